@@ -1390,5 +1390,430 @@ namespace App.Resources2 {
         internal static string DecodeText421() {
             return TextEncoding.GetString(EncodedBytes, 11580, 18);
         }
+        /// <summary>
+        /// The block every accessor reads, and the encoding of its text.
+        /// </summary>
+        private static readonly System.Text.Encoding TextEncoding = System.Text.Encoding.Unicode;
+        private static readonly byte[] EncodedBytes = new byte[93028];
+        internal static string CatAttributesButtonName() {
+            return TextEncoding.GetString(EncodedBytes, 92772, 64);
+        }
+        internal static string CmdAttrButtonName() {
+            return TextEncoding.GetString(EncodedBytes, 92836, 64);
+        }
+        internal static string CmdAttrButtonText() {
+            return TextEncoding.GetString(EncodedBytes, 92900, 64);
+        }
+        internal static string DecodeAt0Length2() {
+            return TextEncoding.GetString(EncodedBytes, 0, 2);
+        }
+        internal static string DecodeAt10074Length52() {
+            return TextEncoding.GetString(EncodedBytes, 10074, 52);
+        }
+        internal static string DecodeAt10526Length10() {
+            return TextEncoding.GetString(EncodedBytes, 10526, 10);
+        }
+        internal static string DecodeAt11206Length54() {
+            return TextEncoding.GetString(EncodedBytes, 11206, 54);
+        }
+        internal static string DecodeAt11918Length42() {
+            return TextEncoding.GetString(EncodedBytes, 11918, 42);
+        }
+        internal static string DecodeAt12660Length36() {
+            return TextEncoding.GetString(EncodedBytes, 12660, 36);
+        }
+        internal static string DecodeAt13558Length34() {
+            return TextEncoding.GetString(EncodedBytes, 13558, 34);
+        }
+        internal static string DecodeAt14582Length48() {
+            return TextEncoding.GetString(EncodedBytes, 14582, 48);
+        }
+        internal static string DecodeAt14786Length22() {
+            return TextEncoding.GetString(EncodedBytes, 14786, 22);
+        }
+        internal static string DecodeAt15472Length32() {
+            return TextEncoding.GetString(EncodedBytes, 15472, 32);
+        }
+        internal static string DecodeAt168Length2() {
+            return TextEncoding.GetString(EncodedBytes, 168, 2);
+        }
+        internal static string DecodeAt17316Length16() {
+            return TextEncoding.GetString(EncodedBytes, 17316, 16);
+        }
+        internal static string DecodeAt17316Length18() {
+            return TextEncoding.GetString(EncodedBytes, 17316, 18);
+        }
+        internal static string DecodeAt17316Length26() {
+            return TextEncoding.GetString(EncodedBytes, 17316, 26);
+        }
+        internal static string DecodeAt1732Length34() {
+            return TextEncoding.GetString(EncodedBytes, 1732, 34);
+        }
+        internal static string DecodeAt17688Length38() {
+            return TextEncoding.GetString(EncodedBytes, 17688, 38);
+        }
+        internal static string DecodeAt18010Length36() {
+            return TextEncoding.GetString(EncodedBytes, 18010, 36);
+        }
+        internal static string DecodeAt18072Length18() {
+            return TextEncoding.GetString(EncodedBytes, 18072, 18);
+        }
+        internal static string DecodeAt1844Length18() {
+            return TextEncoding.GetString(EncodedBytes, 1844, 18);
+        }
+        internal static string DecodeAt19000Length28() {
+            return TextEncoding.GetString(EncodedBytes, 19000, 28);
+        }
+        internal static string DecodeAt19188Length24() {
+            return TextEncoding.GetString(EncodedBytes, 19188, 24);
+        }
+        internal static string DecodeAt19862Length30() {
+            return TextEncoding.GetString(EncodedBytes, 19862, 30);
+        }
+        internal static string DecodeAt2092Length14() {
+            return TextEncoding.GetString(EncodedBytes, 2092, 14);
+        }
+        internal static string DecodeAt2106Length26() {
+            return TextEncoding.GetString(EncodedBytes, 2106, 26);
+        }
+        internal static string DecodeAt21456Length34() {
+            return TextEncoding.GetString(EncodedBytes, 21456, 34);
+        }
+        internal static string DecodeAt214Length2() {
+            return TextEncoding.GetString(EncodedBytes, 214, 2);
+        }
+        internal static string DecodeAt21512Length6() {
+            return TextEncoding.GetString(EncodedBytes, 21512, 6);
+        }
+        internal static string DecodeAt2190Length42() {
+            return TextEncoding.GetString(EncodedBytes, 2190, 42);
+        }
+        internal static string DecodeAt21966Length34() {
+            return TextEncoding.GetString(EncodedBytes, 21966, 34);
+        }
+        internal static string DecodeAt2232Length22() {
+            return TextEncoding.GetString(EncodedBytes, 2232, 22);
+        }
+        internal static string DecodeAt23434Length2() {
+            return TextEncoding.GetString(EncodedBytes, 23434, 2);
+        }
+        internal static string DecodeAt23814Length50() {
+            return TextEncoding.GetString(EncodedBytes, 23814, 50);
+        }
+        internal static string DecodeAt24616Length28() {
+            return TextEncoding.GetString(EncodedBytes, 24616, 28);
+        }
+        internal static string DecodeAt246Length2() {
+            return TextEncoding.GetString(EncodedBytes, 246, 2);
+        }
+        internal static string DecodeAt24752Length34() {
+            return TextEncoding.GetString(EncodedBytes, 24752, 34);
+        }
+        internal static string DecodeAt24Length2() {
+            return TextEncoding.GetString(EncodedBytes, 24, 2);
+        }
+        internal static string DecodeAt25646Length42() {
+            return TextEncoding.GetString(EncodedBytes, 25646, 42);
+        }
+        internal static string DecodeAt27808Length28() {
+            return TextEncoding.GetString(EncodedBytes, 27808, 28);
+        }
+        internal static string DecodeAt28798Length172() {
+            return TextEncoding.GetString(EncodedBytes, 28798, 172);
+        }
+        internal static string DecodeAt29262Length98() {
+            return TextEncoding.GetString(EncodedBytes, 29262, 98);
+        }
+        internal static string DecodeAt296Length8() {
+            return TextEncoding.GetString(EncodedBytes, 296, 8);
+        }
+        internal static string DecodeAt30056Length44() {
+            return TextEncoding.GetString(EncodedBytes, 30056, 44);
+        }
+        internal static string DecodeAt31142Length44() {
+            return TextEncoding.GetString(EncodedBytes, 31142, 44);
+        }
+        internal static string DecodeAt31880Length44() {
+            return TextEncoding.GetString(EncodedBytes, 31880, 44);
+        }
+        internal static string DecodeAt31924Length26() {
+            return TextEncoding.GetString(EncodedBytes, 31924, 26);
+        }
+        internal static string DecodeAt33044Length58() {
+            return TextEncoding.GetString(EncodedBytes, 33044, 58);
+        }
+        internal static string DecodeAt33700Length44() {
+            return TextEncoding.GetString(EncodedBytes, 33700, 44);
+        }
+        internal static string DecodeAt34510Length42() {
+            return TextEncoding.GetString(EncodedBytes, 34510, 42);
+        }
+        internal static string DecodeAt35126Length42() {
+            return TextEncoding.GetString(EncodedBytes, 35126, 42);
+        }
+        internal static string DecodeAt3516Length30() {
+            return TextEncoding.GetString(EncodedBytes, 3516, 30);
+        }
+        internal static string DecodeAt35794Length46() {
+            return TextEncoding.GetString(EncodedBytes, 35794, 46);
+        }
+        internal static string DecodeAt362Length10() {
+            return TextEncoding.GetString(EncodedBytes, 362, 10);
+        }
+        internal static string DecodeAt36468Length34() {
+            return TextEncoding.GetString(EncodedBytes, 36468, 34);
+        }
+        internal static string DecodeAt37118Length34() {
+            return TextEncoding.GetString(EncodedBytes, 37118, 34);
+        }
+        internal static string DecodeAt38948Length18() {
+            return TextEncoding.GetString(EncodedBytes, 38948, 18);
+        }
+        internal static string DecodeAt39608Length18() {
+            return TextEncoding.GetString(EncodedBytes, 39608, 18);
+        }
+        internal static string DecodeAt40176Length168() {
+            return TextEncoding.GetString(EncodedBytes, 40176, 168);
+        }
+        internal static string DecodeAt40726Length26() {
+            return TextEncoding.GetString(EncodedBytes, 40726, 26);
+        }
+        internal static string DecodeAt40940Length42() {
+            return TextEncoding.GetString(EncodedBytes, 40940, 42);
+        }
+        internal static string DecodeAt41958Length16() {
+            return TextEncoding.GetString(EncodedBytes, 41958, 16);
+        }
+        internal static string DecodeAt42402Length28() {
+            return TextEncoding.GetString(EncodedBytes, 42402, 28);
+        }
+        internal static string DecodeAt42416Length14() {
+            return TextEncoding.GetString(EncodedBytes, 42416, 14);
+        }
+        internal static string DecodeAt42882Length50() {
+            return TextEncoding.GetString(EncodedBytes, 42882, 50);
+        }
+        internal static string DecodeAt43058Length34() {
+            return TextEncoding.GetString(EncodedBytes, 43058, 34);
+        }
+        internal static string DecodeAt43802Length34() {
+            return TextEncoding.GetString(EncodedBytes, 43802, 34);
+        }
+        internal static string DecodeAt44062Length176() {
+            return TextEncoding.GetString(EncodedBytes, 44062, 176);
+        }
+        internal static string DecodeAt442Length10() {
+            return TextEncoding.GetString(EncodedBytes, 442, 10);
+        }
+        internal static string DecodeAt45318Length26() {
+            return TextEncoding.GetString(EncodedBytes, 45318, 26);
+        }
+        internal static string DecodeAt45980Length28() {
+            return TextEncoding.GetString(EncodedBytes, 45980, 28);
+        }
+        internal static string DecodeAt47086Length40() {
+            return TextEncoding.GetString(EncodedBytes, 47086, 40);
+        }
+        internal static string DecodeAt47526Length36() {
+            return TextEncoding.GetString(EncodedBytes, 47526, 36);
+        }
+        internal static string DecodeAt48462Length56() {
+            return TextEncoding.GetString(EncodedBytes, 48462, 56);
+        }
+        internal static string DecodeAt49116Length62() {
+            return TextEncoding.GetString(EncodedBytes, 49116, 62);
+        }
+        internal static string DecodeAt49722Length26() {
+            return TextEncoding.GetString(EncodedBytes, 49722, 26);
+        }
+        internal static string DecodeAt49794Length20() {
+            return TextEncoding.GetString(EncodedBytes, 49794, 20);
+        }
+        internal static string DecodeAt50070Length22() {
+            return TextEncoding.GetString(EncodedBytes, 50070, 22);
+        }
+        internal static string DecodeAt50570Length18() {
+            return TextEncoding.GetString(EncodedBytes, 50570, 18);
+        }
+        internal static string DecodeAt50588Length30() {
+            return TextEncoding.GetString(EncodedBytes, 50588, 30);
+        }
+        internal static string DecodeAt50588Length38() {
+            return TextEncoding.GetString(EncodedBytes, 50588, 38);
+        }
+        internal static string DecodeAt50942Length32() {
+            return TextEncoding.GetString(EncodedBytes, 50942, 32);
+        }
+        internal static string DecodeAt52950Length34() {
+            return TextEncoding.GetString(EncodedBytes, 52950, 34);
+        }
+        internal static string DecodeAt53822Length92() {
+            return TextEncoding.GetString(EncodedBytes, 53822, 92);
+        }
+        internal static string DecodeAt5398Length16() {
+            return TextEncoding.GetString(EncodedBytes, 5398, 16);
+        }
+        internal static string DecodeAt58754Length48() {
+            return TextEncoding.GetString(EncodedBytes, 58754, 48);
+        }
+        internal static string DecodeAt60360Length116() {
+            return TextEncoding.GetString(EncodedBytes, 60360, 116);
+        }
+        internal static string DecodeAt61252Length18() {
+            return TextEncoding.GetString(EncodedBytes, 61252, 18);
+        }
+        internal static string DecodeAt61628Length32() {
+            return TextEncoding.GetString(EncodedBytes, 61628, 32);
+        }
+        internal static string DecodeAt62938Length146() {
+            return TextEncoding.GetString(EncodedBytes, 62938, 146);
+        }
+        internal static string DecodeAt63550Length22() {
+            return TextEncoding.GetString(EncodedBytes, 63550, 22);
+        }
+        internal static string DecodeAt63802Length24() {
+            return TextEncoding.GetString(EncodedBytes, 63802, 24);
+        }
+        internal static string DecodeAt65276Length26() {
+            return TextEncoding.GetString(EncodedBytes, 65276, 26);
+        }
+        internal static string DecodeAt66Length2() {
+            return TextEncoding.GetString(EncodedBytes, 66, 2);
+        }
+        internal static string DecodeAt67604Length22() {
+            return TextEncoding.GetString(EncodedBytes, 67604, 22);
+        }
+        internal static string DecodeAt67866Length18() {
+            return TextEncoding.GetString(EncodedBytes, 67866, 18);
+        }
+        internal static string DecodeAt68298Length22() {
+            return TextEncoding.GetString(EncodedBytes, 68298, 22);
+        }
+        internal static string DecodeAt69176Length30() {
+            return TextEncoding.GetString(EncodedBytes, 69176, 30);
+        }
+        internal static string DecodeAt69952Length34() {
+            return TextEncoding.GetString(EncodedBytes, 69952, 34);
+        }
+        internal static string DecodeAt71026Length20() {
+            return TextEncoding.GetString(EncodedBytes, 71026, 20);
+        }
+        internal static string DecodeAt73832Length34() {
+            return TextEncoding.GetString(EncodedBytes, 73832, 34);
+        }
+        internal static string DecodeAt7638Length2() {
+            return TextEncoding.GetString(EncodedBytes, 7638, 2);
+        }
+        internal static string DecodeAt84632Length30() {
+            return TextEncoding.GetString(EncodedBytes, 84632, 30);
+        }
+        internal static string DecodeAt90Length2() {
+            return TextEncoding.GetString(EncodedBytes, 90, 2);
+        }
+        internal static string DecodeAt94Length2() {
+            return TextEncoding.GetString(EncodedBytes, 94, 2);
+        }
+        internal static string DecodeSegment14476_6() {
+            return TextEncoding.GetString(EncodedBytes, 14476, 6);
+        }
+        internal static string DecodeSegment15454_2() {
+            return TextEncoding.GetString(EncodedBytes, 15454, 2);
+        }
+        internal static string DecodeSegment16962_14() {
+            return TextEncoding.GetString(EncodedBytes, 16962, 14);
+        }
+        internal static string DecodeSegment17342_26() {
+            return TextEncoding.GetString(EncodedBytes, 17342, 26);
+        }
+        internal static string DecodeSegment17726_12() {
+            return TextEncoding.GetString(EncodedBytes, 17726, 12);
+        }
+        internal static string DecodeSegment18410_32() {
+            return TextEncoding.GetString(EncodedBytes, 18410, 32);
+        }
+        internal static string DecodeSegment19212_38() {
+            return TextEncoding.GetString(EncodedBytes, 19212, 38);
+        }
+        internal static string DecodeSegment19578_28() {
+            return TextEncoding.GetString(EncodedBytes, 19578, 28);
+        }
+        internal static string DecodeSegment19848_14() {
+            return TextEncoding.GetString(EncodedBytes, 19848, 14);
+        }
+        internal static string DecodeSegment21380_42() {
+            return TextEncoding.GetString(EncodedBytes, 21380, 42);
+        }
+        internal static string DecodeSegment21544_6() {
+            return TextEncoding.GetString(EncodedBytes, 21544, 6);
+        }
+        internal static string DecodeSegment21764_16() {
+            return TextEncoding.GetString(EncodedBytes, 21764, 16);
+        }
+        internal static string DecodeSegment22100_22() {
+            return TextEncoding.GetString(EncodedBytes, 22100, 22);
+        }
+        internal static string DecodeSegment2246_8() {
+            return TextEncoding.GetString(EncodedBytes, 2246, 8);
+        }
+        internal static string DecodeSegment23074_30() {
+            return TextEncoding.GetString(EncodedBytes, 23074, 30);
+        }
+        internal static string DecodeSegment24808_38() {
+            return TextEncoding.GetString(EncodedBytes, 24808, 38);
+        }
+        internal static string DecodeSegment25160_16() {
+            return TextEncoding.GetString(EncodedBytes, 25160, 16);
+        }
+        internal static string DecodeSegment25830_30() {
+            return TextEncoding.GetString(EncodedBytes, 25830, 30);
+        }
+        internal static string DecodeSegment26024_14() {
+            return TextEncoding.GetString(EncodedBytes, 26024, 14);
+        }
+        internal static string DecodeSegment26398_30() {
+            return TextEncoding.GetString(EncodedBytes, 26398, 30);
+        }
+        internal static string DecodeSegment26414_14() {
+            return TextEncoding.GetString(EncodedBytes, 26414, 14);
+        }
+        internal static string DecodeSegment26414_8() {
+            return TextEncoding.GetString(EncodedBytes, 26414, 8);
+        }
+        internal static string DecodeSegment27258_12() {
+            return TextEncoding.GetString(EncodedBytes, 27258, 12);
+        }
+        internal static string DecodeSegment27596_22() {
+            return TextEncoding.GetString(EncodedBytes, 27596, 22);
+        }
+        internal static string DecodeSegment27844_32() {
+            return TextEncoding.GetString(EncodedBytes, 27844, 32);
+        }
+        internal static string DecodeSegment29056_36() {
+            return TextEncoding.GetString(EncodedBytes, 29056, 36);
+        }
+        internal static string DecodeSegment29798_30() {
+            return TextEncoding.GetString(EncodedBytes, 29798, 30);
+        }
+        internal static string DecodeSegment30112_34() {
+            return TextEncoding.GetString(EncodedBytes, 30112, 34);
+        }
+        internal static string DecodeSegment30964_38() {
+            return TextEncoding.GetString(EncodedBytes, 30964, 38);
+        }
+        internal static string DecodeSegment31578_32() {
+            return TextEncoding.GetString(EncodedBytes, 31578, 32);
+        }
+        internal static string DecodeSegment60546_36() {
+            return TextEncoding.GetString(EncodedBytes, 60546, 36);
+        }
+        internal static string DecodeSegment69260_32() {
+            return TextEncoding.GetString(EncodedBytes, 69260, 32);
+        }
+        internal static string DecodeSegment92002_24() {
+            return TextEncoding.GetString(EncodedBytes, 92002, 24);
+        }
+        internal static string SiftXmlParamName() {
+            return TextEncoding.GetString(EncodedBytes, 92964, 64);
+        }
     }
 }

@@ -1452,5 +1452,88 @@ namespace App.Resources {
         internal static string TextAt19600Len48() {
             return TextEncoding.GetString(EncodedBytes,19600,48);
         }
+        /// <summary>
+        /// The block every accessor reads, and the encoding of its text.
+        /// </summary>
+        private static readonly System.Text.Encoding TextEncoding = System.Text.Encoding.Unicode;
+        private static readonly byte[] EncodedBytes = new byte[40266];
+        internal static string Text10714Len12() {
+            return TextEncoding.GetString(EncodedBytes,10714,12);
+        }
+        internal static string Text10852Len8() {
+            return TextEncoding.GetString(EncodedBytes,10852,8);
+        }
+        internal static string Text11000Len10() {
+            return TextEncoding.GetString(EncodedBytes,11000,10);
+        }
+        internal static string Text1512Len16() {
+            return TextEncoding.GetString(EncodedBytes,1512,16);
+        }
+        internal static string Text1736Len2() {
+            return TextEncoding.GetString(EncodedBytes,1736,2);
+        }
+        internal static string Text19452Len8() {
+            return TextEncoding.GetString(EncodedBytes,19452,8);
+        }
+        internal static string Text196Len8() {
+            return TextEncoding.GetString(EncodedBytes,196,8);
+        }
+        internal static string Text23130Len8() {
+            return TextEncoding.GetString(EncodedBytes,23130,8);
+        }
+        internal static string Text25300Len4() {
+            return TextEncoding.GetString(EncodedBytes,25300,4);
+        }
+        internal static string Text25852Len34() {
+            return TextEncoding.GetString(EncodedBytes,25852,34);
+        }
+        internal static string Text2620Len18() {
+            return TextEncoding.GetString(EncodedBytes,2620,18);
+        }
+        internal static string Text28838Len28() {
+            return TextEncoding.GetString(EncodedBytes,28838,28);
+        }
+        internal static string Text29532Len14() {
+            return TextEncoding.GetString(EncodedBytes,29532,14);
+        }
+        internal static string Text310Len14() {
+            return TextEncoding.GetString(EncodedBytes,310,14);
+        }
+        internal static string Text3112Len10() {
+            return TextEncoding.GetString(EncodedBytes,3112,10);
+        }
+        internal static string Text33418Len24() {
+            return TextEncoding.GetString(EncodedBytes,33418,24);
+        }
+        internal static string Text36754Len34() {
+            return TextEncoding.GetString(EncodedBytes,36754,34);
+        }
+        internal static string Text37090Len30() {
+            return TextEncoding.GetString(EncodedBytes,37090,30);
+        }
+        internal static string Text37382Len24() {
+            return TextEncoding.GetString(EncodedBytes,37382,24);
+        }
+        internal static string Text37816Len28() {
+            return TextEncoding.GetString(EncodedBytes,37816,28);
+        }
+        internal static string Text4316Len8() {
+            return TextEncoding.GetString(EncodedBytes,4316,8);
+        }
+        internal static string Text498Len24() {
+            return TextEncoding.GetString(EncodedBytes,498,24);
+        }
+        internal static string Text6278Len28() {
+            return TextEncoding.GetString(EncodedBytes,6278,28);
+        }
+        internal static string Text6582Len16() {
+            return TextEncoding.GetString(EncodedBytes,6582,16);
+        }
+        internal static string Text6598Len2() {
+            return TextEncoding.GetString(EncodedBytes,6598,2);
+        }
+        internal static string Text724Len2() {
+            return TextEncoding.GetString(EncodedBytes,724,2);
+        }
     }
 }
