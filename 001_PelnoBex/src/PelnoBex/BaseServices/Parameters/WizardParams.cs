@@ -66,6 +66,14 @@ namespace PelnoBex.BaseServices.Parameters
         }
 
         /// <summary>
+        /// The value of a table's parameter, as AddCustomParam stored it for that table.
+        /// </summary>
+        public string FindCustomParamWithDefault(string connectionName, string schemaName, string tableName, string key, string defaultValue)
+        {
+            return FindCustomParamWithDefault(TableParamKey(connectionName, schemaName, tableName, key), defaultValue);
+        }
+
+        /// <summary>
         /// The value as a flag; the default when the key is missing or its text is no flag.
         /// </summary>
         public bool FindCustomParamBooleanWithDefault(string key, bool defaultValue)
