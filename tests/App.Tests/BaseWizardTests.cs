@@ -3,6 +3,7 @@ using System.Xml;
 using PelnoBex.BaseServices.UserControls;
 using PelnoBex.BaseServices.WizardForm;
 using Xunit;
+using static Tests.WizardButtons;
 
 namespace App.Tests
 {
@@ -26,23 +27,6 @@ namespace App.Tests
             {
                 Saved++;
             }
-        }
-
-        internal static Button FindButton(Control root, string text)
-        {
-            foreach (Control child in root.Controls)
-            {
-                Button found = child as Button;
-                if (found == null || found.Text != text)
-                {
-                    found = FindButton(child, text);
-                }
-                if (found != null)
-                {
-                    return found;
-                }
-            }
-            return null;
         }
 
         [Fact]

@@ -7,6 +7,7 @@ using PelnoBex.BaseServices.Parameters;
 using PelnoBex.BaseServices.WizardForm;
 using PelnoBex.SchemaHandler.SchemaHandlerADO;
 using VisualStudio;
+using Tests;
 using Xunit;
 
 namespace App.Tests
@@ -29,7 +30,7 @@ namespace App.Tests
                 if (wizard != null)
                 {
                     timer.Stop();
-                    BaseWizardTests.FindButton(wizard, button).PerformClick();
+                    WizardButtons.FindButton(wizard, button).PerformClick();
                 }
             };
             timer.Start();

@@ -25,6 +25,8 @@ namespace BaseServices.Tests
             generator.AddMenuRecord("103", "Maintain Settings", "File32.gif", false, "admin\\CatSettingsEdit.aspx", "");
             generator.AddPageRecord("CatResource", "Attributes", "ResourceID", "ResourceID", project, "CatResourceAttributeEdit.aspx", "");
             generator.SerializeParametersSQL();
+            // A second generation replaces the records of the first.
+            generator.SerializeParametersSQL();
 
             using (NpgsqlConnection connection = new NpgsqlConnection(connectionString))
             {

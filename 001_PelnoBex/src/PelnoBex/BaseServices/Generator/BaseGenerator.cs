@@ -2,7 +2,6 @@ using System;
 using System.Collections;
 using System.Collections.Generic;
 using System.Data;
-using System.Data.Common;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -13,11 +12,12 @@ using Microsoft.CodeAnalysis;
 using Microsoft.CodeAnalysis.CSharp;
 using Microsoft.CodeAnalysis.Emit;
 using Microsoft.CodeAnalysis.VisualBasic;
-using Npgsql;
 using PelnoBex.BaseServices.ExceptionHandler;
 using PelnoBex.BaseServices.Generate;
+using PelnoBex.BaseServices.MetaData;
 using PelnoBex.BaseServices.Parameters;
 using PelnoBex.BaseServices.RegistryHelper;
+using PelnoBex.BaseServices.SQLRepository;
 
 namespace PelnoBex.BaseServices.Generator
 {
@@ -35,15 +35,15 @@ namespace PelnoBex.BaseServices.Generator
 		public event GenerateStatusEventHandler GenerateStatusEvent;
 
 		/// <summary>
-		/// The application's connections; the first one flagged IsFirstConnection, or else the
-		/// first one, is its primary connection.
+		/// The application's connections, at first those the wizard's connection page holds; the
+		/// first one flagged IsFirstConnection, or else the first one, is its primary connection.
 		/// </summary>
-		public ArrayList ConnectionItems = new ArrayList();
+		public ArrayList ConnectionItems = PelnoBex.BaseServices.ConnectionItem.ConnectionItemHelper.GetConnectionItems();
 
 		private static readonly Dictionary<string, Type> compiledTemplates = new Dictionary<string, Type>(StringComparer.OrdinalIgnoreCase);
 
-		private readonly DataTable menuRecords = NewRecordTable("CatMenu", "MenuId", "ParentMenuId", "Label", "ImageURL", "ConnectionName", "ProjectName", "Display", "Type", "Seq", "LinkURL", "RequiredFields", "FolderOption");
-		private readonly DataTable pageRecords = NewRecordTable("CatPage", "GroupName", "Description", "ParentIdFieldName", "FKField", "ProjectName", "PageURL", "RequiredFields");
+		private readonly DataTable menuRecords = MetaDataHelper.NewMenuTable();
+		private readonly DataTable pageRecords = MetaDataHelper.NewPageTable();
 		private StringBuilder output = new StringBuilder();
 		private string existingOutput = "";
 
@@ -425,67 +425,32 @@ namespace PelnoBex.BaseServices.Generator
 
 		/// <summary>
 		/// Stores the parameters (as a parameter file's text), the menu records and the page
-		/// records in the application's primary database, creating their tables when missing.
+		/// records in the application's primary database, creating their tables when missing. The
+		/// records they replace are those of the same projects that an earlier generation stored.
 		/// </summary>
 		public void SerializeParametersSQL()
 		{
 			string file = Path.GetTempFileName();
 			SerializeParameters(file);
-			DataTable parameters = NewRecordTable("CatWizardParameters", "ProjectName", "Parameters");
+			DataTable parameters = OleDbHelper.NewTable("CatWizardParameters", "ProjectName", "Parameters");
 			parameters.Rows.Add(Parameters("NameSpace"), File.ReadAllText(file));
 			File.Delete(file);
 
 			ConnectionItem primary = ConnectionItems.Cast<ConnectionItem>().FirstOrDefault(item => item.IsFirstConnection) ?? (ConnectionItem)ConnectionItems[0];
-			using (DbConnection connection = NpgsqlFactory.Instance.CreateConnection())
+			string connectionString = primary.ConnectionString1;
+			foreach (DataTable table in new[] { parameters, menuRecords, pageRecords })
 			{
-				connection.ConnectionString = primary.ConnectionString1;
-				connection.Open();
-				foreach (DataTable table in new[] { parameters, menuRecords, pageRecords })
+				string columns = string.Join(", ", table.Columns.Cast<DataColumn>().Select(column => column.ColumnName));
+				string values = string.Join(", ", table.Columns.Cast<DataColumn>().Select(column => "@" + column.ColumnName));
+				string[] projects = table.Rows.Cast<DataRow>().Select(row => (string)row["ProjectName"]).Concat(new[] { Parameters("NameSpace") }).Distinct().ToArray();
+				OleDbHelper.CreateTable(connectionString, table);
+				OleDbHelper.ExecuteNonQuery(connectionString, CommandType.Text, "DELETE FROM " + table.TableName + " WHERE ProjectName = ANY(@Projects)", OleDbHelper.Parameter("Projects", projects));
+				foreach (DataRow row in table.Rows)
 				{
-					string columns = string.Join(", ", table.Columns.Cast<DataColumn>().Select(column => column.ColumnName));
-					string types = string.Join(", ", table.Columns.Cast<DataColumn>().Select(column => column.ColumnName + (column.DataType == typeof(int) ? " integer" : " text")));
-					string values = string.Join(", ", table.Columns.Cast<DataColumn>().Select(column => "@" + column.ColumnName));
-					ExecuteSql(connection, "CREATE TABLE IF NOT EXISTS " + table.TableName + " (" + types + ")", null);
-					foreach (DataRow row in table.Rows)
-					{
-						ExecuteSql(connection, "INSERT INTO " + table.TableName + " (" + columns + ") VALUES (" + values + ")", row);
-					}
+					OleDbHelper.ExecuteNonQuery(connectionString, CommandType.Text, "INSERT INTO " + table.TableName + " (" + columns + ") VALUES (" + values + ")",
+						table.Columns.Cast<DataColumn>().Select(column => OleDbHelper.Parameter(column.ColumnName, row[column])).ToArray());
 				}
 			}
-		}
-
-		private static void ExecuteSql(DbConnection connection, string sql, DataRow values)
-		{
-			using (DbCommand command = connection.CreateCommand())
-			{
-				command.CommandText = sql;
-				if (values != null)
-				{
-					foreach (DataColumn column in values.Table.Columns)
-					{
-						DbParameter parameter = command.CreateParameter();
-						parameter.ParameterName = column.ColumnName;
-						parameter.Value = values[column];
-						command.Parameters.Add(parameter);
-					}
-				}
-				command.ExecuteNonQuery();
-			}
-		}
-
-		/// <summary>
-		/// A table of records; the columns whose name ends in Id or that count (Display, Seq) hold
-		/// numbers, the others text.
-		/// </summary>
-		private static DataTable NewRecordTable(string name, params string[] columns)
-		{
-			DataTable table = new DataTable(name);
-			foreach (string column in columns)
-			{
-				bool number = column == "MenuId" || column == "Display" || column == "Seq";
-				table.Columns.Add(column, number ? typeof(int) : typeof(string));
-			}
-			return table;
 		}
 
 		#endregion

@@ -291,6 +291,7 @@ namespace PelnoBex.BaseServices.UserControls
             this.Controls.Add(this.btnAddConnection);
             this.Controls.Add(this.dataGridConnectionItems);
             this.Name = StringTable.DecodeAt2190Length42();
+            this.Size = new System.Drawing.Size(787, 502);
             this.Load += new System.EventHandler(this.CATConnectionDataGrid_Load);
             ((System.ComponentModel.ISupportInitialize)(this.dataGridConnectionItems)).EndInit();
             this.ResumeLayout(false);

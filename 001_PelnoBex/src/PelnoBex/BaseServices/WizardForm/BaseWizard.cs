@@ -2,16 +2,19 @@ using System;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
+using System.Threading;
 using System.Windows.Forms;
 using System.Xml;
 using Crownwood.Magic.Controls;
+using PelnoBex.BaseServices.ExceptionHandler;
 using PelnoBex.BaseServices.UserControls;
 
 namespace PelnoBex.BaseServices.WizardForm
 {
     /// <summary>
     /// The wizard's window. Each Page element of the definition becomes a page, and each Control
-    /// element in it a page control, made by the control type's (XmlNode, BaseWizard) constructor.
+    /// element in it a page control, made by the control type's (XmlNode, BaseWizard) constructor
+    /// and docked as its Dock attribute says.
     /// Next stays on the page while a control of it refuses; Finish saves every control's
     /// parameters and closes with OK; Cancel closes with Cancel.
     /// </summary>
@@ -20,6 +23,15 @@ namespace PelnoBex.BaseServices.WizardForm
         public WizardControl Wizard;
 
         private readonly List<CATBaseUserControl> pageControls = new List<CATBaseUserControl>();
+
+        /// <summary>
+        /// An error that reaches the window's message loop is logged, as the pages log theirs, and
+        /// the wizard goes on.
+        /// </summary>
+        static BaseWizard()
+        {
+            Application.ThreadException += delegate (object sender, ThreadExceptionEventArgs e) { ExceptionLogger.PublishCATException(e.Exception); };
+        }
 
         public BaseWizard(XmlDocument definition)
         {
@@ -38,6 +50,10 @@ namespace PelnoBex.BaseServices.WizardForm
                 {
                     Type controlType = Type.GetType(controlNode.GetAttribute("Type"), true);
                     CATBaseUserControl control = (CATBaseUserControl)Activator.CreateInstance(controlType, new object[] { controlNode, this });
+                    if (controlNode.HasAttribute("Dock"))
+                    {
+                        control.Dock = (DockStyle)Enum.Parse(typeof(DockStyle), controlNode.GetAttribute("Dock"));
+                    }
                     page.Controls.Add(control);
                     pageControls.Add(control);
                 }

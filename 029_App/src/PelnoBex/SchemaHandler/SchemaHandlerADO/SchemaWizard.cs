@@ -3,6 +3,7 @@ using System.IO;
 using System.Windows.Forms;
 using System.Xml;
 using EnvDTE;
+using PelnoBex.BaseServices.ConnectionItem;
 using PelnoBex.BaseServices.Parameters;
 using PelnoBex.BaseServices.WizardForm;
 
@@ -34,6 +35,8 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				string[] nameValue = customParam.ToString().Split(new char[] { '=' }, 2);
 				wizardParams.AddCustomParam(nameValue[0].Trim(), nameValue.Length > 1 ? nameValue[1].Trim() : "");
 			}
+			// The connection page starts with no connection.
+			ConnectionItemHelper.GetConnectionsDataSet();
 
 			XmlDocument definition = new XmlDocument();
 			// CodeBase is where the assembly was loaded from, even when a host runs a shadow copy of it.
