@@ -3,6 +3,8 @@ using System.IO;
 using System.Linq;
 using System.Windows.Forms;
 using EnvDTE;
+using App.Resources;
+using PelnoBex.BaseServices.ConnectionItem;
 using PelnoBex.BaseServices.Parameters;
 using PelnoBex.BaseServices.WizardForm;
 using PelnoBex.SchemaHandler.SchemaHandlerADO;
@@ -14,13 +16,14 @@ namespace App.Tests
 {
     public class SchemaWizardTests
     {
+        private static readonly object[] NewProject = { EnvDTE.Constants.vsWizardNewProject, "Orders", "/tmp/Orders", "/opt", true, "Orders", false };
+
         /// <summary>
-        /// Runs the wizard as Visual Studio does for a new project, pressing the named button once
-        /// the wizard's window is open.
+        /// Runs the wizard as Visual Studio does in that context, doing what the user does once the
+        /// wizard's window is open, then pressing the named button.
         /// </summary>
-        private static wizardResult Execute(VsDte dte, string button, params object[] customParams)
+        private static wizardResult Execute(VsDte dte, object[] contextParams, Action onOpen, string button, params object[] customParams)
         {
-            object[] contextParams = { EnvDTE.Constants.vsWizardNewProject, "Orders", "/tmp/Orders", "/opt", true, "Orders", false };
             wizardResult result = wizardResult.wizardResultFailure;
             Timer timer = new Timer();
             timer.Interval = 100;
@@ -30,6 +33,7 @@ namespace App.Tests
                 if (wizard != null)
                 {
                     timer.Stop();
+                    onOpen();
                     WizardButtons.FindButton(wizard, button).PerformClick();
                 }
             };
@@ -37,6 +41,36 @@ namespace App.Tests
             new SchemaWizard().Execute(dte, IntPtr.Zero, ref contextParams, ref customParams, ref result);
             timer.Dispose();
             return result;
+        }
+
+        private static wizardResult Execute(VsDte dte, string button, params object[] customParams)
+        {
+            return Execute(dte, (object[])NewProject.Clone(), delegate { }, button, customParams);
+        }
+
+        [Fact]
+        public void FinishReadsThePrimaryConnectionsSchemaAndGeneratesInEitherContext()
+        {
+            object[] addItem = { EnvDTE.Constants.vsWizardAddItem, "Orders", null, "/tmp/Orders", "Customer.aspx", "/opt", false };
+            foreach (object[] context in new[] { NewProject, addItem })
+            {
+                VsDte dte = new VsDte(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString()));
+                string connectionString = SchemaReaderTests.NewOrdersSchema();
+                SchemaCache.ADOSchemaReader = new SchemaReader();
+
+                // The connection as the connection page stores it, and the flag that lets generation proceed.
+                wizardResult result = Execute(dte, (object[])context.Clone(), delegate
+                {
+                    ConnectionItemHelper.SaveToDataSet("Orders", "", "", true, false, false, false, false, false, false, false, ConnectionItemHelper.GetConnectionsDataSet(),
+                        "", "", "", connectionString, "", "", "", "", "", "", "", "");
+                }, "Finish", StringTable.TextAt470Len22() + "=True");
+
+                Assert.Equal(wizardResult.wizardResultSuccess, result);
+                Assert.Equal(new[] { "active_customer", "customer", "order_line" }, SchemaCache.ADOSchemaReader.Tables.Select(table => table.TableName));
+                Assert.Equal("103", SchemaCache.GlobalEntities.GetEntity("MENU", 103).GetAttribute("MenuId"));
+                // The generator has begun: it keeps the project's file group.
+                Assert.Equal("orders", ParamCache.GlobalWizardParams.FindCustomParam(StringTable.BlobText005()));
+            }
         }
 
         [Fact]

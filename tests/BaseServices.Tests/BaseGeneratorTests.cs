@@ -119,8 +119,8 @@ namespace BaseServices.Tests
 
             Assert.Equal("say \\\"hi\\\"\\\\n\\r\\n", generator.EscapedCS("say \"hi\"\\n\r\n"));
             Assert.Equal("a &lt; b &amp;&amp; c &gt; &quot;d&quot; &apos;e&apos;", generator.EscapedXML("a < b && c > \"d\" 'e'"));
-            Assert.Equal("OrderDetailsID", generator.PascalCaseName("order_details ID"));
-            Assert.Equal("", generator.PascalCaseName(""));
+            Assert.Equal("OrderDetailsID", BaseGenerator.PascalCaseName("order_details ID"));
+            Assert.Equal("", BaseGenerator.PascalCaseName(""));
             Assert.Equal("Descript", generator.Truncate("Description", 8));
             Assert.Equal("Short", generator.Truncate("Short", 8));
         }

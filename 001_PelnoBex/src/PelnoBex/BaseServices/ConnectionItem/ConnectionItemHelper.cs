@@ -111,13 +111,21 @@ namespace PelnoBex.BaseServices.ConnectionItem
 		}
 
 		/// <summary>
-		/// The connection string of the primary connection: the first flagged IsFirstConnection, or
-		/// else the first; "" when there is none.
+		/// The primary connection: the first flagged IsFirstConnection, or else the first; null
+		/// when there is none.
+		/// </summary>
+		public static Connection GetPrimaryConnectionItem()
+		{
+			Connection[] items = GetConnectionItems().Cast<Connection>().ToArray();
+			return items.FirstOrDefault(item => item.IsFirstConnection) ?? items.FirstOrDefault();
+		}
+
+		/// <summary>
+		/// The primary connection's connection string; "" when there is none.
 		/// </summary>
 		public static string GetPrimaryADOConnectionString()
 		{
-			Connection[] items = GetConnectionItems().Cast<Connection>().ToArray();
-			Connection primary = items.FirstOrDefault(item => item.IsFirstConnection) ?? items.FirstOrDefault();
+			Connection primary = GetPrimaryConnectionItem();
 			return primary == null ? "" : primary.ConnectionString1 ?? "";
 		}
 

@@ -125,7 +125,7 @@ namespace PelnoBex.BaseServices.Generator
 		/// Each word of the name starts with a capital and the words are joined; anything but
 		/// letters and digits separates words. The rest of each word stays as it is.
 		/// </summary>
-		public string PascalCaseName(string name)
+		public static string PascalCaseName(string name)
 		{
 			StringBuilder pascal = new StringBuilder();
 			bool wordStart = true;
@@ -266,7 +266,8 @@ namespace PelnoBex.BaseServices.Generator
 		}
 
 		/// <summary>
-		/// The Template class of the source file, compiled once; null when it does not compile.
+		/// The Template class of the source file, compiled once; null when it does not compile. An
+		/// import that is no namespace name is left out.
 		/// </summary>
 		private Type CompileTemplate(string sourcePath, string[] refAssemblies, string[] importNamespaces)
 		{
@@ -275,6 +276,7 @@ namespace PelnoBex.BaseServices.Generator
 			{
 				return templateType;
 			}
+			importNamespaces = importNamespaces.Where(ns => ns.Split('.').All(Microsoft.CodeAnalysis.CSharp.SyntaxFacts.IsValidIdentifier)).ToArray();
 			List<MetadataReference> references = ReferenceLocations(refAssemblies).Select(location => (MetadataReference)MetadataReference.CreateFromFile(location)).ToList();
 			string source = File.ReadAllText(sourcePath);
 			string assemblyName = "Template" + Guid.NewGuid().ToString("N");
@@ -312,7 +314,7 @@ namespace PelnoBex.BaseServices.Generator
 		/// <summary>
 		/// The files of the assemblies that every template needs (the framework's core, Visual
 		/// Basic's runtime, this engine and the generator with what they reference) and of those
-		/// the request names, by path or by assembly name.
+		/// the request names, by path or by assembly name; a name that is no file here is left out.
 		/// </summary>
 		private IEnumerable<string> ReferenceLocations(string[] refAssemblies)
 		{
@@ -326,7 +328,11 @@ namespace PelnoBex.BaseServices.Generator
 			string frameworkDir = Path.GetDirectoryName(typeof(object).Assembly.Location);
 			foreach (string reference in refAssemblies)
 			{
-				locations.Add(File.Exists(reference) ? reference : Path.Combine(frameworkDir, reference));
+				string location = File.Exists(reference) ? reference : frameworkDir + Path.DirectorySeparatorChar + reference;
+				if (File.Exists(location))
+				{
+					locations.Add(location);
+				}
 			}
 			return locations;
 		}

@@ -34,6 +34,14 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 		/// </summary>
 		public Entities GlobalEntities;
 
+		/// <summary>
+		/// The schema the generator was built with.
+		/// </summary>
+		public SchemaReader Schema
+		{
+			get { return AdoSchemaReader; }
+		}
+
 		#endregion
 
 		#region .ctor
@@ -571,7 +579,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 
 									Project objNewProject = GetProjectFromName(_soln, GenerateProject2.CreateProjectNodeName);
 
-									GenerateProject2.proj = objNewProject;
+									GenerateProject2.Project = objNewProject;
 		
 								}
 							}
@@ -897,7 +905,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				foreach(GenerateProjectRequest ProjectRequest in objGenerateSolutionRequest.GenerateProjectItems)
 				{
 
-					Project proj = ProjectRequest.proj;
+					Project proj = ProjectRequest.Project;
 
 					foreach(GenerateRequest oItem in ProjectRequest.GenerateItems)
 					{
@@ -1047,7 +1055,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 					if(strVSBaseFilePath != StringTable.TextAt38690Len8() &&
 						objGenerateSolutionRequest.GenerateProjectItems.Count == 1)
 					{
-						Project objSingleProject = objGenerateSolutionRequest.GenerateProjectItems[0].proj;
+						Project objSingleProject = objGenerateSolutionRequest.GenerateProjectItems[0].Project;
 
 						base.ReparentDesignerFiles(objSingleProject);
 					}
@@ -1152,7 +1160,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 								if(PrimaryRequest.IsPrimaryProject == true)
 								{
 
-									CreateProject = PrimaryRequest.proj;
+									CreateProject = PrimaryRequest.Project;
 								}
 							}
 
@@ -1160,7 +1168,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 						else if(objGenerateSolutionRequest.GenerateProjectItems.Count == 1)
 						{
 
-							CreateProject = objGenerateSolutionRequest.GenerateProjectItems[0].proj;
+							CreateProject = objGenerateSolutionRequest.GenerateProjectItems[0].Project;
 
 						}
 

@@ -1,0 +1,11 @@
+using System.Collections.Generic;
+
+namespace PelnoBex.SchemaHandler.SchemaHandlerADO
+{
+	/// <summary>
+	/// The tables and views of a schema, in the order they were read.
+	/// </summary>
+	public class ADOTables : List<ADOTable>
+	{
+	}
+}
