@@ -15,22 +15,22 @@ namespace PridaDor
 				Generator.Write("<%@ Page language=\"");
 // Parameter values are written unescaped into attribute text, so a quote in a setting would end
 // the attribute early.
-Generator.Write(Generator.Parameters["PageLanguage"]);
+Generator.Write(Generator.Parameters("PageLanguage"));
 // The suffix is appended after "ResetPassword.aspx.", so a setting of "cs" gives
 // "ResetPassword.aspx.cs".
 Generator.Write("\" MasterPageFile=\"~/MasterPage.master\" CodeFile=\"ResetPassword.aspx.");
-Generator.Write(Generator.Parameters["PageSuffix"]);
+Generator.Write(Generator.Parameters("PageSuffix"));
 Generator.Write("\" AutoEventWireup=\"false\" Inherits=\"");
-Generator.Write(Generator.Parameters["Namespace"]);
+Generator.Write(Generator.Parameters("Namespace"));
 // Inherits and MasterType both prefix the same Namespace setting, so the code-behind class and
 // master class must live in that namespace.
 Generator.WriteLine(".ResetPassword\" %>");
 Generator.Write("<%@ MasterType TypeName=\"");
-Generator.Write(Generator.Parameters["Namespace"]);
+Generator.Write(Generator.Parameters("Namespace"));
 Generator.WriteLine(".CATBaseMaster\" %>");
 Generator.WriteLine("<%@ Register TagPrefix=\"Include\" TagName=\"PageGroupTabs\" Src=\"~/_uc/PageGroupTabs.ascx\" %>");
 Generator.Write("<%@ Import Namespace=\"");
-Generator.Write(Generator.Parameters["Namespace"]);
+Generator.Write(Generator.Parameters("Namespace"));
 Generator.WriteLine("\" %>");
 Generator.WriteLine("<asp:Content id=\"Content1\" ContentPlaceHolderid=\"PageContent\" Runat=\"Server\">");
 Generator.WriteLine("<Include:PageGroupTabs id=\"PageGroupTabs1\" runat=\"server\"></Include:PageGroupTabs>");

@@ -1,0 +1,79 @@
+Imports Npgsql
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Each template part, in order, generates its file through the generator; the lines checked come
+''' from the input: the wizard parameters (Namespace Orders.Web, BLNamespace Business, DLNamespace Data,
+''' PageLanguage VB, SystemDescription Order desk), the tables and columns read, their relationship, the
+''' customer table's Description (Our customers) and the connection (OrdersConnection).
+''' </summary>
+Public Class TemplateTests
+    Implements IClassFixture(Of TemplateFixture)
+
+    Private ReadOnly fixture As TemplateFixture
+
+    Public Sub New(fixture As TemplateFixture)
+        Me.fixture = fixture
+    End Sub
+
+    <Theory>
+    <InlineData("003_PridaDor", "CatUserData.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web.Data")>
+    <InlineData("004_PridaDor", "AddDialog.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""AddDialog.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.AddDialog"" %>")>
+    <InlineData("005_PridaDor", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
+    <InlineData("006_PridaDor", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
+    <InlineData("007_PridaDor", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
+    <InlineData("008_PridaDor", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog")>
+    <InlineData("009_PridaDor", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
+    <InlineData("010_PridaDor", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;")>
+    <InlineData("011_PridaDor", "CatResourceTypeBrowse.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
+    <InlineData("012_PridaDor", "V8.0_Standard_VB_ItemTemplates_Web_WebServiceFrame.vb", "customer", "'*  Class:      CustomerWebServiceFrame.aspx.cs", "Imports Orders.Web.Business")>
+    <InlineData("013_PridaDor", "Template.vb", "customer", "<title>Help for Our customers edit screen</title>", "customer_id:", "OrderLine grid:")>
+    <InlineData("014_PridaDor", "Template.vb", "customer", "<title>Help for Our customers view screen</title>", "customer_id:", "OrderLine grid:")>
+    <InlineData("015_PridaDor", "Template.cs", Nothing, "<%@ Page language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""ResetPassword.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ResetPassword"" %>")>
+    <InlineData("016_PridaDor", "template.vb", Nothing, "<%@ Control CodeFile=""TreePopup.ascx.vb"" Language=""VB"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopup"" %>")>
+    <InlineData("017_PridaDor", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web")>
+    <InlineData("018_PridaDor", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
+    <InlineData("019_PridaDor", "ImageUpload.aspx.generator.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""ImageUpload.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ImageUpload"" %>")>
+    <InlineData("020_PridaDor", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
+    <InlineData("021_PridaDor", "HelpInfo.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""HelpInfo.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.HelpInfo"" %>")>
+    <InlineData("022_PridaDor", "Template.vb", "customer", "<%@ MasterType TypeName=""Orders.Web.CATBaseMaster"" %>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" cssclass=""LabelStyle"">customer_id:</asp:Label>")>
+    <InlineData("023_PridaDor", "Template.vb", Nothing, "' Project Name: Order desk", "Namespace Orders.Web")>
+    <InlineData("024_PridaDor", "Template.cs", Nothing, "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""Login.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.Login"" %>")>
+    <InlineData("025_PridaDor", "Template.vb", "customer", "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" AutoEventWireup=""false"" CodeFile=""CustomerView.aspx.vb"" Inherits=""Orders.Web.CustomerView""%>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" CssClass=""LabelStyle"">customer_id:</asp:Label>")>
+    <InlineData("026_PridaDor", "Template.vb", Nothing, "<%@ Control Language=""VB"" AutoEventWireup=""false"" CodeFile=""RolesEdit.ascx.vb"" Inherits=""Orders.Web.RolesEdit"" TargetSchema=""http://schemas.microsoft.com/intellisense/ie5"" %>")>
+    <InlineData("027_PridaDor", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
+    <InlineData("028_PridaDor", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
+    <InlineData("030_PridaDor", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
+    <InlineData("031_PridaDor", "Template.vb", "customer", "// Class Name:   CustomerWebService.cs", "return CustomerBusiness.Load(""OrdersConnectionConnectionString"", CustomerId, withChildren);")>
+    Public Sub TemplateGeneratesItsFile(part As String, templateFile As String, table As String, ParamArray expectedLines As String())
+        Dim lines As String() = fixture.Generate(part, templateFile, table)
+
+        Dim trimmed As String() = Array.ConvertAll(lines, Function(line) line.Trim())
+        For Each expected As String In expectedLines
+            Assert.Contains(expected, trimmed)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PerTableTemplateWritesNoFileForATableWithoutPrimaryKey()
+        Assert.Null(fixture.Generate("030_PridaDor", "Template.vb", "note"))
+    End Sub
+
+    <Fact>
+    Public Sub MenuRecordGoesUnderItsMenuEntity()
+        fixture.Generate("027_PridaDor", "Template.vb")
+        fixture.LastGenerator.SerializeParametersSQL()
+
+        Using connection As New NpgsqlConnection(fixture.ConnectionString)
+            connection.Open()
+            Using reader As NpgsqlDataReader = New NpgsqlCommand("SELECT ParentMenuId, Label FROM CatMenu WHERE ProjectName = 'Orders.Web'", connection).ExecuteReader()
+                Assert.True(reader.Read())
+                Assert.Equal("103", reader.GetString(0))
+                Assert.Equal("Maintain Settings", reader.GetString(1))
+                Assert.False(reader.Read())
+            End Using
+        End Using
+    End Sub
+End Class
