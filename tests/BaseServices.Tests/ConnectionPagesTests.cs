@@ -49,18 +49,19 @@ namespace BaseServices.Tests
         }
 
         /// <summary>
-        /// The wizard of one page holding the control, and a page after it.
+        /// The wizard of one page holding the control, with the settings given as its child tags,
+        /// and a page after it.
         /// </summary>
-        private static BaseWizard ShowWizard(Type control)
+        internal static BaseWizard ShowWizard(Type control, string settings = "")
         {
             XmlDocument definition = new XmlDocument();
-            definition.LoadXml("<Wizard><Page><Control Type=\"" + control.AssemblyQualifiedName + "\" Dock=\"Fill\" /></Page><Page /></Wizard>");
+            definition.LoadXml("<Wizard><Page><Control Type=\"" + control.AssemblyQualifiedName + "\" Dock=\"Fill\">" + settings + "</Control></Page><Page /></Wizard>");
             BaseWizard wizard = new BaseWizard(definition);
             wizard.Show();
             return wizard;
         }
 
-        private static T PageControl<T>(BaseWizard wizard, int page) where T : Control
+        internal static T PageControl<T>(BaseWizard wizard, int page) where T : Control
         {
             return (T)wizard.Wizard.WizardPages[page].Controls[0];
         }
@@ -68,7 +69,7 @@ namespace BaseServices.Tests
         /// <summary>
         /// Answers the first open window that fits, once it opens.
         /// </summary>
-        private static void WhenOpen(Func<Form, bool> fits, Action<Form> answer)
+        internal static void WhenOpen(Func<Form, bool> fits, Action<Form> answer)
         {
             Timer timer = new Timer();
             timer.Interval = 100;

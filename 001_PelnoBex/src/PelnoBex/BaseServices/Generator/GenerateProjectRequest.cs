@@ -18,7 +18,7 @@ namespace PelnoBex.BaseServices.Generator
 		public ArrayList TemplateGroups = new ArrayList();
 		public ArrayList ProjectReferences = new ArrayList();
 		public ArrayList ProjectReferenceDLLs = new ArrayList();
-		private Project _proj;
+		private EnvDTE.Project _proj;
 		private bool _isProjectCreateRequired = false;
 		private bool _isPrimaryProject = false;
 		/// <summary>
@@ -40,7 +40,7 @@ namespace PelnoBex.BaseServices.Generator
 		/// </summary>
 		/// <param name="proj">Project object for the Solution item to update.</param>
 		/// <param name="ProjectName">Name of this project.</param>
-		public GenerateProjectRequest(Project proj, string ProjectName)
+		public GenerateProjectRequest(EnvDTE.Project proj, string ProjectName)
 		{
 			_proj = proj;
 			_projName = ProjectName;
@@ -49,7 +49,7 @@ namespace PelnoBex.BaseServices.Generator
 		/// <summary>
 		/// Gets or sets the Project object for this project.
 		/// </summary>
-		public Project Project
+		public EnvDTE.Project Project
 		{
 			get{ return _proj; }
 			set{ _proj = value; }

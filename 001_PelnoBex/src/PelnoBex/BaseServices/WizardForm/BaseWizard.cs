@@ -13,8 +13,9 @@ namespace PelnoBex.BaseServices.WizardForm
 {
     /// <summary>
     /// The wizard's window. Each Page element of the definition becomes a page, and each Control
-    /// element in it a page control, made by the control type's (XmlNode, BaseWizard) constructor
-    /// and docked as its Dock attribute says.
+    /// element in it a page control, made by the control type's (XmlNode, BaseWizard) constructor;
+    /// the element's other attributes set the control's properties of their names (Dock, Location,
+    /// Size...).
     /// Next stays on the page while a control of it refuses; Finish saves every control's
     /// parameters and closes with OK; Cancel closes with Cancel.
     /// </summary>
@@ -50,9 +51,13 @@ namespace PelnoBex.BaseServices.WizardForm
                 {
                     Type controlType = Type.GetType(controlNode.GetAttribute("Type"), true);
                     CATBaseUserControl control = (CATBaseUserControl)Activator.CreateInstance(controlType, new object[] { controlNode, this });
-                    if (controlNode.HasAttribute("Dock"))
+                    foreach (XmlAttribute attribute in controlNode.Attributes)
                     {
-                        control.Dock = (DockStyle)Enum.Parse(typeof(DockStyle), controlNode.GetAttribute("Dock"));
+                        if (attribute.Name != "Type")
+                        {
+                            PropertyDescriptor property = TypeDescriptor.GetProperties(control)[attribute.Name];
+                            property.SetValue(control, property.Converter.ConvertFromInvariantString(attribute.Value));
+                        }
                     }
                     page.Controls.Add(control);
                     pageControls.Add(control);
