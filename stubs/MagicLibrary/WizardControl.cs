@@ -10,7 +10,8 @@ namespace Crownwood.Magic.Controls
 {
     /// <summary>
     /// Back and Next move between the pages; a NextClick handler may refuse the move. Finish and
-    /// Cancel only raise their events.
+    /// Cancel only raise their events. The statuses that pages set hold, but showing the last page
+    /// turns Finish on, so the user can always finish there.
     /// </summary>
     public class WizardControl : UserControl
     {
@@ -74,6 +75,10 @@ namespace Crownwood.Magic.Controls
                 page.Dock = DockStyle.Fill;
                 pageArea.Controls.Add(page);
                 title.Text = page.Title;
+                if (value == WizardPages.Count - 1)
+                {
+                    finish.Enabled = true;
+                }
             }
         }
 

@@ -20,9 +20,9 @@ namespace App.Tests
 
         /// <summary>
         /// Runs the wizard as Visual Studio does in that context, doing what the user does once the
-        /// wizard's window is open, then pressing the named button.
+        /// wizard's window is open, then pressing the named buttons in turn.
         /// </summary>
-        private static wizardResult Execute(VsDte dte, object[] contextParams, Action onOpen, string button, params object[] customParams)
+        private static wizardResult Execute(VsDte dte, object[] contextParams, Action onOpen, string[] buttons, params object[] customParams)
         {
             wizardResult result = wizardResult.wizardResultFailure;
             Timer timer = new Timer();
@@ -34,7 +34,15 @@ namespace App.Tests
                 {
                     timer.Stop();
                     onOpen();
-                    WizardButtons.FindButton(wizard, button).PerformClick();
+                    foreach (string button in buttons)
+                    {
+                        WizardButtons.FindButton(wizard, button).PerformClick();
+                    }
+                    // A wizard that the buttons leave open ends as cancelled, not as a hung run.
+                    if (wizard.DialogResult == DialogResult.None)
+                    {
+                        wizard.Close();
+                    }
                 }
             };
             timer.Start();
@@ -45,7 +53,7 @@ namespace App.Tests
 
         private static wizardResult Execute(VsDte dte, string button, params object[] customParams)
         {
-            return Execute(dte, (object[])NewProject.Clone(), delegate { }, button, customParams);
+            return Execute(dte, (object[])NewProject.Clone(), delegate { }, new[] { button }, customParams);
         }
 
         [Fact]
@@ -63,7 +71,7 @@ namespace App.Tests
                 {
                     ConnectionItemHelper.SaveToDataSet("Orders", "", "", true, false, false, false, false, false, false, false, ConnectionItemHelper.GetConnectionsDataSet(),
                         "", "", "", connectionString, "", "", "", "", "", "", "", "");
-                }, "Finish", StringTable.TextAt470Len22() + "=True");
+                }, new[] { "Finish" }, StringTable.TextAt470Len22() + "=True");
 
                 Assert.Equal(wizardResult.wizardResultSuccess, result);
                 Assert.Equal(new[] { "active_customer", "customer", "order_line" }, SchemaCache.ADOSchemaReader.Tables.Select(table => table.TableName));
@@ -71,6 +79,25 @@ namespace App.Tests
                 // The generator has begun: it keeps the project's file group.
                 Assert.Equal("orders", ParamCache.GlobalWizardParams.FindCustomParam(StringTable.BlobText005()));
             }
+        }
+
+        [Fact]
+        public void FinishOnTheLastPageAfterNextOnEveryPageReadsThePrimaryConnectionsSchema()
+        {
+            VsDte dte = new VsDte(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString()));
+            string connectionString = SchemaReaderTests.NewOrdersSchema();
+            SchemaCache.ADOSchemaReader = new SchemaReader();
+
+            // Next on the connection page creates the application's tables and leaves Finish off.
+            wizardResult result = Execute(dte, (object[])NewProject.Clone(), delegate
+            {
+                ConnectionItemHelper.SaveToDataSet("Orders", "", "", true, false, false, false, false, false, false, false, ConnectionItemHelper.GetConnectionsDataSet(),
+                    "", "", "", connectionString, "", "", "", "", "", "", "", "");
+            }, new[] { "Next >", "Next >", "Finish" }, StringTable.TextAt470Len22() + "=True");
+
+            Assert.Equal(wizardResult.wizardResultSuccess, result);
+            Assert.Contains("catmenu", SchemaCache.ADOSchemaReader.Tables.Select(table => table.TableName));
+            Assert.Contains("order_line", SchemaCache.ADOSchemaReader.Tables.Select(table => table.TableName));
         }
 
         [Fact]
