@@ -56,6 +56,15 @@ namespace App.Tests
             return Execute(dte, (object[])NewProject.Clone(), delegate { }, new[] { button }, customParams);
         }
 
+        /// <summary>
+        /// Stores the primary connection as the connection page's dialog does.
+        /// </summary>
+        private static void StoreConnection(string connectionString)
+        {
+            ConnectionItemHelper.SaveToDataSet("Orders", "", "", true, false, false, false, false, false, false, false, ConnectionItemHelper.GetConnectionsDataSet(),
+                "", "", "", connectionString, "", "", "", "", "", "", "", "");
+        }
+
         [Fact]
         public void FinishReadsThePrimaryConnectionsSchemaAndGeneratesInEitherContext()
         {
@@ -66,12 +75,9 @@ namespace App.Tests
                 string connectionString = SchemaReaderTests.NewOrdersSchema();
                 SchemaCache.ADOSchemaReader = new SchemaReader();
 
-                // The connection as the connection page stores it, and the flag that lets generation proceed.
-                wizardResult result = Execute(dte, (object[])context.Clone(), delegate
-                {
-                    ConnectionItemHelper.SaveToDataSet("Orders", "", "", true, false, false, false, false, false, false, false, ConnectionItemHelper.GetConnectionsDataSet(),
-                        "", "", "", connectionString, "", "", "", "", "", "", "", "");
-                }, new[] { "Finish" }, StringTable.TextAt470Len22() + "=True");
+                // The flag lets generation proceed.
+                wizardResult result = Execute(dte, (object[])context.Clone(), delegate { StoreConnection(connectionString); },
+                    new[] { "Finish" }, StringTable.TextAt470Len22() + "=True");
 
                 Assert.Equal(wizardResult.wizardResultSuccess, result);
                 Assert.Equal(new[] { "active_customer", "customer", "order_line" }, SchemaCache.ADOSchemaReader.Tables.Select(table => table.TableName));
@@ -89,11 +95,8 @@ namespace App.Tests
             SchemaCache.ADOSchemaReader = new SchemaReader();
 
             // Next on the connection page creates the application's tables and leaves Finish off.
-            wizardResult result = Execute(dte, (object[])NewProject.Clone(), delegate
-            {
-                ConnectionItemHelper.SaveToDataSet("Orders", "", "", true, false, false, false, false, false, false, false, ConnectionItemHelper.GetConnectionsDataSet(),
-                    "", "", "", connectionString, "", "", "", "", "", "", "", "");
-            }, new[] { "Next >", "Next >", "Finish" }, StringTable.TextAt470Len22() + "=True");
+            wizardResult result = Execute(dte, (object[])NewProject.Clone(), delegate { StoreConnection(connectionString); },
+                new[] { "Next >", "Next >", "Finish" }, StringTable.TextAt470Len22() + "=True");
 
             Assert.Equal(wizardResult.wizardResultSuccess, result);
             Assert.Contains("catmenu", SchemaCache.ADOSchemaReader.Tables.Select(table => table.TableName));
