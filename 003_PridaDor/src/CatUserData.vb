@@ -571,7 +571,7 @@ Public Class Template
 		Dim strStandardCatchBlock As New StringBuilder
 		
 		If DbPrefix = "SqlCe" Then
-			strStandardCatchBlock.Append("			catch (SqlCeException ex)" & Environment.NewLine)
+			strStandardCatchBlock.Append("			catch (System.Data.SqlServerCe.SqlCeException ex)" & Environment.NewLine)
 			strStandardCatchBlock.Append("			{" & Environment.NewLine)
 			strStandardCatchBlock.Append("				ExceptionPublisher.PublishEx(ex, true);" & Environment.NewLine)
 			strStandardCatchBlock.Append("				throw;" & Environment.NewLine)
@@ -592,6 +592,7 @@ Public Class Template
 				strStandardCatchBlock.Append("				{" & Environment.NewLine)
 				strStandardCatchBlock.Append("					throw;" & Environment.NewLine)
 				strStandardCatchBlock.Append("				}" & Environment.NewLine)
+				strStandardCatchBlock.Append("				throw;" & Environment.NewLine)
 			Else
 				strStandardCatchBlock.Append("				throw;" & Environment.NewLine)
 			End If
@@ -605,6 +606,7 @@ Public Class Template
 				strStandardCatchBlock.Append("				{" & Environment.NewLine)
 				strStandardCatchBlock.Append("					throw;" & Environment.NewLine)
 				strStandardCatchBlock.Append("				}" & Environment.NewLine)
+				strStandardCatchBlock.Append("				throw;" & Environment.NewLine)
 			Else
 				strStandardCatchBlock.Append("				throw;" & Environment.NewLine)
 			End If

@@ -340,7 +340,7 @@ Generator.WriteLine(vbTab & vbTab & vbTab & "this.menuTables.Text = ""Tables"";"
 ' all, and the item is disabled below.
 Dim intViews As Integer = 0
 For Each objTable In Generator.Tables
-	If objTable.TableType = "VIEW" Then
+	If objTable.TableType = "VIEW" AndAlso Not objTable.IsExcluded Then
 intViews += 1
 	End If
 Next
@@ -353,7 +353,7 @@ If intViews > 0 Then
 Generator.WriteLine(vbTab & vbTab & vbTab & "this.menuViews.MenuItems.AddRange(new System.Windows.Forms.MenuItem[] {")
 strDelimiter = ""
 For Each objTable In Generator.Tables
-	If objTable.TableType = "VIEW" Then
+	If objTable.TableType = "VIEW" AndAlso Not objTable.IsExcluded Then
 Generator.Write(vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab)
 Generator.Write(strDelimiter)
 Generator.Write("this.menu")
@@ -376,7 +376,7 @@ Else
 ' test as the AddRange above so the positions line up.
 intLow = 0
 For Each objTable In Generator.Tables
-	If objTable.TableType = "VIEW" Then
+	If objTable.TableType = "VIEW" AndAlso Not objTable.IsExcluded Then
 ' View display names are derived the same way as table names, and they feed the menu text here.
 Dim strDisplayName As String = Generator.EscapedCS(Generator.ParametersWithDefault(objTable.ConnectionName, objTable.Schema, objTable.TableName, "Description", objTable.TableName))
 Generator.WriteLine(vbTab & vbTab & vbTab & "// ")
@@ -504,6 +504,7 @@ Generator.WriteLine(vbTab & vbTab & vbTab & "this.FilesTab.Size = new System.Dra
 Generator.WriteLine(vbTab & vbTab & vbTab & "this.FilesTab.SizeMode = System.Windows.Forms.TabSizeMode.FillToRight;")
 Generator.WriteLine(vbTab & vbTab & vbTab & "this.FilesTab.TabIndex = 2;")
 Generator.WriteLine(vbTab & vbTab & vbTab & "this.FilesTab.SelectedIndexChanged += new System.EventHandler(this.FilesTab_SelectedIndexChanged);")
+Generator.WriteLine(vbTab & vbTab & vbTab & "this.FilesTab.DoubleClick += new System.EventHandler(this.FilesTab_DoubleClick);")
 Generator.WriteLine(vbTab & vbTab & vbTab & "// ")
 Generator.WriteLine(vbTab & vbTab & vbTab & "// HeaderPanel")
 Generator.WriteLine(vbTab & vbTab & vbTab & "// ")

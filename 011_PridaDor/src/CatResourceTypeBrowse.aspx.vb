@@ -68,7 +68,7 @@ Public Class Template
 		Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & vbTab & "lblTypeDescription.Text = CatResources.GetResourceTypeDescription(""ConnectionString"", strResourceTypeID);")
 		Generator.WriteLine("")
 		Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & vbTab & "string imgTypeImageSQL = ""Select [ImageLarge] From [dbo].[CATResourceType]"";")
-		Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & vbTab & "imgTypeImageSQL += "" WHERE [ResourceTypeId] = "" + strResourceTypeID;")
+		Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & vbTab & "imgTypeImageSQL += "" WHERE [ResourceTypeId] = "" + int.Parse(strResourceTypeID);")
 		Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & vbTab & "imgTypeImage.ImageUrl = ""../_inc/CatDisplayImage.aspx?Command="" + StringHandling.EncodeUrl(imgTypeImageSQL);")
 		Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & vbTab & "cmdSearch.ToolTip += ""Search for resources belonging to "" + strTypeName;")
 		Generator.WriteLine("")

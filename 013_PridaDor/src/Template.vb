@@ -63,7 +63,7 @@ Public Sub GenerateCode(ByRef Generator As SchemaGenerator)
         ' Upper-casing the EditSelect value lets the HIDDEN and DISPLAY ONLY tests below match
         ' regardless of how the parameter was cased.
         SelectCol = ColumnData.FindCustomParam("EditSelect").ToString.ToUpper
-        Dim strColumnDescription As String = Generator.EscapedCS(ColumnData.FindCustomParamWithDefault("Description", ColumnData.ColumnName))
+        Dim strColumnDescription As String = Generator.EscapedXML(ColumnData.FindCustomParamWithDefault("Description", ColumnData.ColumnName))
         Dim xmlColumnDisplayType As String = ColumnData.FindCustomParam("ColumnDisplayType")
         Dim strControlType As String = Generator.GetXMLElement(xmlColumnDisplayType, "ControlType")
         Dim strLookupTable As String = Generator.GetXMLElement(xmlColumnDisplayType, "LookupTable")
@@ -146,7 +146,7 @@ Public Sub GenerateCode(ByRef Generator As SchemaGenerator)
                 Generator.WriteLine(" field. 		")
 
             ElseIf ColumnData.DefaultControlType = "checkbox" Then
-                Generator.Write("			Use the dropdown in order to specify the required entry for the ")
+                Generator.Write("			Use the checkbox in order to specify the required entry for the ")
                 Generator.Write(strColumnDescription)
                 Generator.WriteLine(" field. 		")
 

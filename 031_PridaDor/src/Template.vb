@@ -324,7 +324,7 @@ Public Class Template
     Dim theCatchString As New StringBuilder
 
     If DbPrefix = "SqlCe" Then
-      theCatchString.Append("			catch (SqlCeException ex)" & Environment.NewLine)
+      theCatchString.Append("			catch (System.Data.SqlServerCe.SqlCeException ex)" & Environment.NewLine)
       theCatchString.Append("			{" & Environment.NewLine)
       theCatchString.Append("				ExceptionPublisher.PublishEx(ex, true);" & Environment.NewLine)
       theCatchString.Append("				throw;" & Environment.NewLine)
@@ -344,6 +344,7 @@ Public Class Template
         theCatchString.Append("				{" & Environment.NewLine)
         theCatchString.Append("					throw;" & Environment.NewLine)
         theCatchString.Append("				}" & Environment.NewLine)
+        theCatchString.Append("				throw;" & Environment.NewLine)
       Else
         theCatchString.Append("				throw;" & Environment.NewLine)
       End If
@@ -357,6 +358,7 @@ Public Class Template
         theCatchString.Append("				{" & Environment.NewLine)
         theCatchString.Append("					throw;" & Environment.NewLine)
         theCatchString.Append("				}" & Environment.NewLine)
+        theCatchString.Append("				throw;" & Environment.NewLine)
       Else
         theCatchString.Append("				throw;" & Environment.NewLine)
       End If

@@ -34,9 +34,9 @@ Public Class TemplateFixture
 
     ''' <summary>
     ''' The lines that the template of the part writes for the table (none for a project-level
-    ''' template); Nothing when it writes no file.
+    ''' template), with the settings given besides the common ones; Nothing when it writes no file.
     ''' </summary>
-    Public Function Generate(part As String, templateFile As String, Optional tableName As String = Nothing) As String()
+    Public Function Generate(part As String, templateFile As String, Optional tableName As String = Nothing, Optional settings As String()() = Nothing) As String()
         ParamCache.InitCache()
         Dim params As WizardParams = ParamCache.GlobalWizardParams
         For Each setting As String() In New String()() {
@@ -44,6 +44,9 @@ Public Class TemplateFixture
                 New String() {"BLNamespace", "Business"}, New String() {"DLNamespace", "Data"}, New String() {"ADONETDatabaseClient", "SqlClient"},
                 New String() {"PageLanguage", "VB"}, New String() {"PageSuffix", "vb"}, New String() {"WebServicesDir", "WS"},
                 New String() {"LocalDirectory", "/tmp/Orders"}, New String() {"ResourceFullPath", "/tmp/Orders/Resources"}}
+            params.AddCustomParam(setting(0), setting(1))
+        Next
+        For Each setting As String() In If(settings, New String()() {})
             params.AddCustomParam(setting(0), setting(1))
         Next
         params.AddCustomParam("Orders", SchemaName, "customer", "Description", "Our customers")

@@ -1,4 +1,5 @@
 Imports Npgsql
+Imports PelnoBex.SchemaHandler.SchemaHandlerADO
 Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -24,10 +25,10 @@ Public Class TemplateTests
     <InlineData("005_PridaDor", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
     <InlineData("006_PridaDor", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
     <InlineData("007_PridaDor", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
-    <InlineData("008_PridaDor", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog")>
+    <InlineData("008_PridaDor", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog", "Public IframeHTML As String", "Public Property DialogTitle() As String", "If Not (Request(""ScreenName"") Is Nothing) AndAlso Not (Request(""ScreenName"").Length = 0) Then")>
     <InlineData("009_PridaDor", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
-    <InlineData("010_PridaDor", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;")>
-    <InlineData("011_PridaDor", "CatResourceTypeBrowse.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
+    <InlineData("010_PridaDor", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;", "ViewScript += ""ShowResourceViewPopup('View Resource','ResourceID','"" + HttpUtility.JavaScriptStringEncode(txtOriginalValueResourceId.Text) + ""');"";")>
+    <InlineData("011_PridaDor", "CatResourceTypeBrowse.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web", "imgTypeImageSQL += "" WHERE [ResourceTypeId] = "" + int.Parse(strResourceTypeID);")>
     <InlineData("012_PridaDor", "V8.0_Standard_VB_ItemTemplates_Web_WebServiceFrame.vb", "customer", "'*  Class:      CustomerWebServiceFrame.aspx.cs", "Imports Orders.Web.Business")>
     <InlineData("013_PridaDor", "Template.vb", "customer", "<title>Help for Our customers edit screen</title>", "customer_id:", "OrderLine grid:")>
     <InlineData("014_PridaDor", "Template.vb", "customer", "<title>Help for Our customers view screen</title>", "customer_id:", "OrderLine grid:")>
@@ -54,6 +55,40 @@ Public Class TemplateTests
         For Each expected As String In expectedLines
             Assert.Contains(expected, trimmed)
         Next
+    End Sub
+
+    <Theory>
+    <InlineData("003_PridaDor", "CatUserData.vb", Nothing)>
+    <InlineData("031_PridaDor", "Template.vb", "customer")>
+    Public Sub CatchBlocksCompileAndLeaveTheMethod(part As String, templateFile As String, table As String)
+        Dim sqlCe As String() = Array.ConvertAll(fixture.Generate(part, templateFile, table, {New String() {"ADONETDatabaseClient", "SqlServerCe"}}), Function(line) line.Trim())
+        Assert.Contains("catch (System.Data.SqlServerCe.SqlCeException ex)", sqlCe)
+
+        ' Where the exception policy does not rethrow, the catch still throws, so RecordExists and
+        ' the methods returning a value do not fall through.
+        Dim framework As String() = Array.ConvertAll(fixture.Generate(part, templateFile, table, {New String() {"FrameworkException", "True"}}), Function(line) line.Trim())
+        Dim policy As Integer = Array.IndexOf(framework, "if (rethrow)")
+        Assert.Equal({"{", "throw;", "}", "throw;", "}"}, framework.Skip(policy + 1).Take(5))
+    End Sub
+
+    <Fact>
+    Public Sub MainFormLeavesOutAnExcludedView()
+        Dim view As ADOTable = fixture.Schema.Tables.Find(Function(table) table.TableName = "active_customer")
+        view.IsExcluded = True
+        Try
+            Dim lines As String() = Array.ConvertAll(fixture.Generate("007_PridaDor", "frmMain.vb"), Function(line) line.Trim())
+            Assert.DoesNotContain(lines, Function(line) line.Contains("menuActiveCustomer"))
+            Assert.Contains("this.menuViews.Enabled = false;", lines)
+        Finally
+            view.IsExcluded = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResourceEditPageRecordsItsReturnTargetOnTheFirstLoadOnly()
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("010_PridaDor", "CatResourceRelatedResourceEdit.aspx.vb"), Function(line) line.Trim())
+        Dim record As Integer = Array.IndexOf(lines, "// Record the refering page so we can return there after the update is processed:")
+        Assert.Equal({"if (!Page.IsPostBack)", "{"}, lines.Skip(record - 2).Take(2))
     End Sub
 
     <Fact>
