@@ -47,7 +47,7 @@ Public Class Template
 
         For Each column In Generator.Table.Columns
             ' Uses the column's Description parameter when set, otherwise the raw column name.
-            fieldName = Generator.EscapedCS(column.FindCustomParamWithDefault("Description", column.ColumnName))
+            fieldName = Generator.EscapedXML(column.FindCustomParamWithDefault("Description", column.ColumnName))
             Generator.WriteLine(vbTab & "<tr valign=""top"">")
             Generator.WriteLine(vbTab & vbTab & "<td class=""FieldName"">")
             Generator.Write(vbTab & vbTab & vbTab)

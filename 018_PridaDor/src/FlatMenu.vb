@@ -77,7 +77,7 @@ Public Class Template
         Generator.WriteLine("     Dim RequiredFieldsPresent As Boolean = False ")
         Generator.WriteLine("     Dim MenuSQLString As String = ""SELECT * FROM CatMenu WHERE Display=1 AND Type='Menu' AND ProjectName='"" + Settings.ProjectName + ""' AND ConnectionName = '"" + Settings.ConnectionName + ""' ORDER BY Seq, Label"" ")
         Generator.WriteLine("     dsMenu = BLL.CatMenuBusiness.LoadAllSqlDataSet(""ConnectionString"", MenuSQLString) ")
-        Generator.WriteLine("     If Not (dsMenu Is Nothing) And Not (dsMenu.Tables.Count = 0) Then ")
+        Generator.WriteLine("     If Not (dsMenu Is Nothing) AndAlso Not (dsMenu.Tables.Count = 0) Then ")
         Generator.WriteLine("       Dim dv As DataView = New DataView ")
         Generator.WriteLine("       dv.Table = dsMenu.Tables(0) ")
         ' Top-level items are the rows with no parent. Each one is wrapped in its own <ul> by
@@ -90,10 +90,11 @@ Public Class Template
         ' RequiredFields holds comma-separated names. An empty value means the item is shown
         ' with no session check.
         Generator.WriteLine("             RequiredFields = dr(""RequiredFields"").ToString.Split("","".ToCharArray) ")
+        Generator.WriteLine("             RequiredFieldsPresent = True ")
         Generator.WriteLine("             For Each RequiredField As String In RequiredFields ")
         ' Session keys are the row's ConnectionName, a dot and the field name, e.g.
         ' "Main.CustomerId".
-        Generator.WriteLine("               RequiredFieldsPresent = (Not (objStateEngine(dr(""ConnectionName"").ToString + ""."" + RequiredField).ToString = """")) ")
+        Generator.WriteLine("               RequiredFieldsPresent = RequiredFieldsPresent AndAlso (Not (objStateEngine(dr(""ConnectionName"").ToString + ""."" + RequiredField).ToString = """")) ")
         Generator.WriteLine("             Next ")
         Generator.WriteLine("             If RequiredFieldsPresent Then ")
         Generator.WriteLine("               AddNode(dr) ")
@@ -176,8 +177,9 @@ Public Class Template
         Generator.WriteLine("           For Each dr As DataRowView In dv ")
         Generator.WriteLine("             If Not (dr(""RequiredFields"").ToString = """") Then ")
         Generator.WriteLine("               RequiredFields = dr(""RequiredFields"").ToString.Split("","".ToCharArray) ")
+        Generator.WriteLine("               RequiredFieldsPresent = True ")
         Generator.WriteLine("               For Each RequiredField As String In RequiredFields ")
-        Generator.WriteLine("                 RequiredFieldsPresent = (Not (objStateEngine(dr(""ConnectionName"").ToString + ""."" + RequiredField).ToString = """")) ")
+        Generator.WriteLine("                 RequiredFieldsPresent = RequiredFieldsPresent AndAlso (Not (objStateEngine(dr(""ConnectionName"").ToString + ""."" + RequiredField).ToString = """")) ")
         Generator.WriteLine("               Next ")
         Generator.WriteLine("               If RequiredFieldsPresent Then ")
         Generator.WriteLine("                 AddChildNode(dr) ")

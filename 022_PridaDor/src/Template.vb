@@ -155,7 +155,7 @@ Public Class Template
                 blnShowForHide = True
             End If
 
-            escapedColumnDescription = Generator.EscapedCS(objColumn.FindCustomParamWithDefault("Description", objColumn.ColumnName))
+            escapedColumnDescription = Generator.EscapedXML(objColumn.FindCustomParamWithDefault("Description", objColumn.ColumnName))
             ' ColumnDisplayType is an XML fragment, and each setting is read from it by element
             ' name.
             strColumnDisplayType = objColumn.FindCustomParam("ColumnDisplayType")

@@ -103,7 +103,7 @@ Public Class Template
 		For Each Column In Generator.Table.Columns
 
 			' The label text falls back to the raw column name when no Description is set.
-			columnDescription = Generator.EscapedCS( _
+			columnDescription = Generator.EscapedXML( _
 				Column.FindCustomParamWithDefault("Description", Column.ColumnName))
 
 			columnDisplay = Column.FindCustomParamBooleanWithDefault("ViewDisplay", True)
@@ -313,7 +313,7 @@ Public Class Template
 		For Each R As ADORelationship In Generator.Table.ChildRelationships
 			If TableExists(R.FKTableName, Generator.Tables) Then
 				Dim CustomParamNode As String = R.FindCustomParam("SelectRelationship")
-				If Generator.GetXMLElement(CustomParamNode, "RelationshipSelect", "True") = "True" Then
+				If Generator.GetXMLElement(CustomParamNode, "RelationshipSelect", "True") = "True" And R.FKTable.PKColumns.Count > 0 Then
 					If Generator.GetXMLElement(CustomParamNode, "RelationshipChildCollection", "True") = "True" Then
 						If Generator.GetXMLElement(CustomParamNode, "RelationshipChildTabControl") = "Show As Grid" Then
 							CountGrids = CountGrids + 1

@@ -7,9 +7,10 @@ Imports PelnoBex.BaseServices.Security
 Imports PelnoBex.SchemaHandler.SchemaHandlerADO
 
 ''' <summary>
-''' A schema of the test database, read as the wizard reads it: a customer table with an identity key,
-''' its order lines (a foreign key to it), a view of the active customers, and a note table with no
-''' primary key. Runs a template part's own source file through the generator.
+''' A schema of the test database, read as the wizard reads it: a customer table with an identity key
+''' (its name column described as Name &amp; "nick"), its order lines (a foreign key to it), a view of
+''' the active customers, and a note table with no primary key. Runs a template part's own source file
+''' through the generator.
 ''' </summary>
 Public Class TemplateFixture
     Public ReadOnly ConnectionString As String
@@ -30,6 +31,7 @@ Public Class TemplateFixture
         ParamCache.InitCache()
         Schema = New SchemaReader()
         Schema.ReadSchema(New ConnectionItem With {.ConnectionName = "Orders", .ConnectionNameDefault = "OrdersConnection", .ConnectionString1 = ConnectionString})
+        Schema.Tables.Find(Function(table) table.TableName = "customer").Columns.Find(Function(column) column.ColumnName = "name").AddCustomParam("Description", "Name & ""nick""")
     End Sub
 
     ''' <summary>

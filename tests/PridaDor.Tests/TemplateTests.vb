@@ -8,7 +8,9 @@ Imports Xunit
 ''' Each template part, in order, generates its file through the generator; the lines checked come
 ''' from the input: the wizard parameters (Namespace Orders.Web, BLNamespace Business, DLNamespace Data,
 ''' PageLanguage VB, SystemDescription Order desk), the tables and columns read, their relationship, the
-''' customer table's Description (Our customers) and the connection (OrdersConnection).
+''' customer table's Description (Our customers), its name column's (Name &amp; "nick") and the connection
+''' (OrdersConnection); and the lines that keep the generated code right on other input (a missing
+''' request value, a postback, markup in a stored value).
 ''' </summary>
 Public Class TemplateTests
     Implements IClassFixture(Of TemplateFixture)
@@ -34,12 +36,17 @@ Public Class TemplateTests
     <InlineData("014_PridaDor", "Template.vb", "customer", "<title>Help for Our customers view screen</title>", "customer_id:", "OrderLine grid:")>
     <InlineData("015_PridaDor", "Template.cs", Nothing, "<%@ Page language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""ResetPassword.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ResetPassword"" %>")>
     <InlineData("016_PridaDor", "template.vb", Nothing, "<%@ Control CodeFile=""TreePopup.ascx.vb"" Language=""VB"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopup"" %>")>
-    <InlineData("017_PridaDor", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web")>
-    <InlineData("018_PridaDor", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
+    <InlineData("017_PridaDor", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web",
+        "private Boolean NoUserError { get { return Convert.ToBoolean(ViewState[""NoUserError""]); } set { ViewState[""NoUserError""] = value; } }",
+        "lblMessage.Text =  ""Password for '"" + HttpUtility.HtmlEncode(UserName) + ""' has been reset to: "" + NewPassword + ""<br>Click 'OK' to return to User edit screen"";")>
+    <InlineData("018_PridaDor", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web", "If Not (dsMenu Is Nothing) AndAlso Not (dsMenu.Tables.Count = 0) Then")>
     <InlineData("019_PridaDor", "ImageUpload.aspx.generator.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""ImageUpload.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ImageUpload"" %>")>
-    <InlineData("020_PridaDor", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
+    <InlineData("020_PridaDor", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web",
+        "public string strIframeHTML;", "if (!string.IsNullOrEmpty(Title))",
+        "if (!string.IsNullOrEmpty(PageURL) && Uri.TryCreate(PageURL, UriKind.RelativeOrAbsolute, out PageUri) && (!PageUri.IsAbsoluteUri || PageUri.Scheme == Uri.UriSchemeHttp || PageUri.Scheme == Uri.UriSchemeHttps))")>
     <InlineData("021_PridaDor", "HelpInfo.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""HelpInfo.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.HelpInfo"" %>")>
-    <InlineData("022_PridaDor", "Template.vb", "customer", "<%@ MasterType TypeName=""Orders.Web.CATBaseMaster"" %>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" cssclass=""LabelStyle"">customer_id:</asp:Label>")>
+    <InlineData("022_PridaDor", "Template.vb", "customer", "<%@ MasterType TypeName=""Orders.Web.CATBaseMaster"" %>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" cssclass=""LabelStyle"">customer_id:</asp:Label>",
+        "<asp:Label id=""lblLabelName"" runat=""server"" cssclass=""LabelStyle"">Name &amp; &quot;nick&quot;:</asp:Label>")>
     <InlineData("023_PridaDor", "Template.vb", Nothing, "' Project Name: Order desk", "Namespace Orders.Web")>
     <InlineData("024_PridaDor", "Template.cs", Nothing, "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""Login.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.Login"" %>")>
     <InlineData("025_PridaDor", "Template.vb", "customer", "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" AutoEventWireup=""false"" CodeFile=""CustomerView.aspx.vb"" Inherits=""Orders.Web.CustomerView""%>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" CssClass=""LabelStyle"">customer_id:</asp:Label>")>
@@ -89,6 +96,25 @@ Public Class TemplateTests
         Dim lines As String() = Array.ConvertAll(fixture.Generate("010_PridaDor", "CatResourceRelatedResourceEdit.aspx.vb"), Function(line) line.Trim())
         Dim record As Integer = Array.IndexOf(lines, "// Record the refering page so we can return there after the update is processed:")
         Assert.Equal({"if (!Page.IsPostBack)", "{"}, lines.Skip(record - 2).Take(2))
+    End Sub
+
+    <Fact>
+    Public Sub FlatMenuShowsAnItemOnlyWhenEveryRequiredFieldIsPresent()
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("018_PridaDor", "FlatMenu.vb"), Function(line) line.Trim())
+
+        Assert.Equal(2, Array.FindAll(lines, Function(line) line = "RequiredFieldsPresent = True").Length)
+        Assert.Equal(2, Array.FindAll(lines, Function(line) line = "RequiredFieldsPresent = RequiredFieldsPresent AndAlso (Not (objStateEngine(dr(""ConnectionName"").ToString + ""."" + RequiredField).ToString = """"))").Length)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsPageKeepsEachAreasStoredStyleAndTheTabFontColour()
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("027_PridaDor", "Template.vb"), Function(line) line.Trim())
+
+        For Each area As String In New String() {"NavBar", "Tab", "Footer"}
+            Assert.Contains(lines, Function(line) line.StartsWith("UISupport.PopulateComboBox(cbo" & area & "Style, ") AndAlso line.EndsWith(", obj." & area & "Style.ToString)"))
+        Next
+        ' Saved in the global mode as in the custom one.
+        Assert.Equal(2, Array.FindAll(lines, Function(line) line = "obj.TabFontColor = txtTabFontColor.Text").Length)
     End Sub
 
     <Fact>
