@@ -137,24 +137,37 @@ namespace BaseServices.Tests
             Assert.Equal(connectionString, item.ConnectionString1);
         }
 
+        /// <summary>
+        /// Presses Next and closes the message that it shows; true when one showed.
+        /// </summary>
+        private static bool NextShowsMessage(BaseWizard wizard)
+        {
+            bool messageShown = false;
+            WhenOpen(form => form.GetType().FullName.Contains("MessageBox"), message =>
+            {
+                messageShown = true;
+                message.Close();
+            });
+            WizardButtons.FindButton(wizard, "Next >").PerformClick();
+            return messageShown;
+        }
+
         [Fact]
-        public void NextWithNoConnectionShowsTheMessageAndStays()
+        public void NextWithNoConnectionStaysAndNextWhoseTablesFailGivesTheButtonsBack()
         {
             ParamCache.InitCache();
             ConnectionItemHelper.GetConnectionsDataSet();
-            bool messageShown = false;
 
             using (BaseWizard wizard = ShowWizard(typeof(CATConnectionDataGrid)))
             {
-                WhenOpen(form => form.GetType().FullName.Contains("MessageBox"), message =>
-                {
-                    messageShown = true;
-                    message.Close();
-                });
-                WizardButtons.FindButton(wizard, "Next >").PerformClick();
-
-                Assert.True(messageShown);
+                Assert.True(NextShowsMessage(wizard));
                 Assert.Equal(0, wizard.Wizard.SelectedIndex);
+
+                // A schema that is not there: creating the first table fails, and the buttons come back.
+                SaveConnection("Orders", Environment.GetEnvironmentVariable("PELNOBEX_TEST_DB") + ";Search Path=s" + Guid.NewGuid().ToString("N"), true);
+                Assert.True(NextShowsMessage(wizard));
+                Assert.True(WizardButtons.FindButton(wizard, "Cancel").Enabled);
+                Assert.Equal(Cursors.Default, wizard.Cursor);
             }
         }
 

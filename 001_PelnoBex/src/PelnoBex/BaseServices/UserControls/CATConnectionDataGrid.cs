@@ -748,9 +748,9 @@ namespace PelnoBex.BaseServices.UserControls
 
         /// <summary>
         /// Creates the tables in a fixed order, with the progress bar showing each step. Returns
-        /// false only when there is no connection row or the ADO connection string is invalid,
-        /// which keeps the user on the page. An exception is logged and shown, but the result stays
-        /// true.
+        /// false when there is no connection row, the ADO connection string is invalid or a step
+        /// throws, which keeps the user on the page. An exception is logged and shown, and
+        /// navigation comes back.
         /// </summary>
         public override bool OnNextClick() 
         {
@@ -849,6 +849,8 @@ namespace PelnoBex.BaseServices.UserControls
             catch (Exception ex)
             {
                 ExceptionLogger.PublishCATException(ex);
+                DisableForCreate(false);
+                boolSucceeded = false;
                 System.Windows.Forms.MessageBox.Show(StringTable.DecodeAt29262Length98() + ex.Message, StringTable.DecodeAt40940Length42());
             }
             // Runs on every path, including after an exception, so the bar is empty when the page
