@@ -431,6 +431,7 @@ namespace PelnoBex.BaseServices.UserControls
                 {
                     ConnectionItemEdit connEdit = new ConnectionItemEdit();
                     connEdit.ShowDialog();
+                    connEdit.Dispose();
                 }
                 // Reloading refreshes the grid from the cache before the steps below read it.
                 LoadDatasetParams();
@@ -667,6 +668,7 @@ namespace PelnoBex.BaseServices.UserControls
                         string strConnectionText = dataGridConnectionItems[hti.Row, 0].ToString();
                         ConnectionItemEdit ConnEdit = new ConnectionItemEdit(strConnectionText);
                         ConnEdit.ShowDialog();
+                        ConnEdit.Dispose();
                         // Reloads so that changes made in the dialog show in the grid and in the
                         // Add button state.
                         LoadDatasetParams();

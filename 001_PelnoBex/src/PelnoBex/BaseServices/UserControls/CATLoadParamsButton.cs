@@ -171,6 +171,7 @@ namespace PelnoBex.BaseServices.UserControls
                         OpenLoadedParamsFile.ShowDialog();
                     
                         string CurrentParamFileName = OpenLoadedParamsFile.FileName;
+                        OpenLoadedParamsFile.Dispose();
 
                         if (CurrentParamFileName == "")
                         {
@@ -186,6 +187,7 @@ namespace PelnoBex.BaseServices.UserControls
                     {
                         frmProjectList frmListProject = new frmProjectList();
                         frmListProject.ShowDialog();
+                        frmListProject.Dispose();
                     }
 
                     // Runs after either branch, so an entity name already in the cache before the
