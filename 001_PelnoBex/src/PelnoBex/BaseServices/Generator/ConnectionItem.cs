@@ -297,13 +297,13 @@ namespace PelnoBex.BaseServices.Generator
         private string Xml_Encode_Connection_String(string lv_Input)
         {
 
-            string lv_Output = lv_Input.Replace(Constants.AmpersandXmlEncode, Constants.AmpersandXmlEncodeReplace);
+            // Credentials are put in before encoding, so the stored username and password are
+            // encoded with the rest. If this step fails, the whole result is an empty string.
+            string lv_Output = Encode_Password_For_IBM_DB2(lv_Input);
+
+            lv_Output = lv_Output.Replace(Constants.AmpersandXmlEncode, Constants.AmpersandXmlEncodeReplace);
             lv_Output = lv_Output.Replace(Constants.SingleQuoteXmlEncode, Constants.SingleQuoteXmlEncodeReplace);
             lv_Output = lv_Output.Replace(StringTable.DecodeSegment15454_2(), Constants.LessThanXmlEncodeReplace);
-
-            // Credentials are put in after encoding, so the stored username and password go into
-            // the output unencoded. If this step fails, the whole result is an empty string.
-            lv_Output = Encode_Password_For_IBM_DB2(lv_Output);
 
             return lv_Output;
         }
@@ -333,9 +333,9 @@ namespace PelnoBex.BaseServices.Generator
                 {
                     String lv_ConnectionStringArrayValue = lv_ConnectionStringArray.GetValue(i).ToString();
 
-                    String[] lv_string1 = lv_ConnectionStringArrayValue.Split(lv_KeyValueSeparatorChar);
-                    // A piece without exactly one key-value separator is dropped. That covers
-                    // empty pieces, a bare key, and a value that itself contains the separator.
+                    String[] lv_string1 = lv_ConnectionStringArrayValue.Split(lv_KeyValueSeparatorChar, 2);
+                    // A piece without a key-value separator is dropped: an empty piece or a bare
+                    // key. A value may itself contain the separator.
                     if (lv_string1.Length == 2)
                     {
 
@@ -379,8 +379,7 @@ namespace PelnoBex.BaseServices.Generator
         /// <summary>
         /// Rewrites the values of the credential keys with the stored username and password and
         /// leaves other pairs unchanged. Every kept pair is followed by a separator, so a non-empty
-        /// result always ends with one. Pieces that do not split into exactly two parts are
-        /// dropped.
+        /// result always ends with one. Pieces without a key-value separator are dropped.
         /// </summary>
         private string Encode_Password_For_IBM_DB2(string lv_Input)
         {
@@ -403,7 +402,7 @@ namespace PelnoBex.BaseServices.Generator
                 {
                     String lv_ConnectionStringArrayValue = lv_ConnectionStringArray.GetValue(i).ToString();
 
-                    String[] lv_string = lv_ConnectionStringArrayValue.Split(lv_KeyValueSeparatorChar);
+                    String[] lv_string = lv_ConnectionStringArrayValue.Split(lv_KeyValueSeparatorChar, 2);
                     if (lv_string.Length == 2)
                     {
 
