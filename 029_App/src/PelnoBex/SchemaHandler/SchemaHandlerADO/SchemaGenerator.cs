@@ -672,6 +672,10 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 
 				ExecuteGenerate(objGenerateSolutionRequest,CreateNewSolution);
 			}
+			catch(CancelWizardException ex)
+			{
+				throw new CancelWizardException(ex.Message);
+			}
 			catch(Exception ex)
 			{
 				ExceptionLogger.PublishCATException(ex);
@@ -1608,12 +1612,12 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 					
 					}
 
-					// && binds tighter than ||, so this reads (match and not negated) or (no match
+					// && binds tighter than ||, so this reads (no match and not negated) or (match
 					// and negated); either case vetoes the artifact and stops at the first failing
 					// condition row. With no rows the task is always evaluated.
-					if(bIsPositiveMatch == true && 
+					if(bIsPositiveMatch == false && 
 						strNegation.ToUpper() != StringTable.TextAt33598Len14() || 
-						bIsPositiveMatch == false && strNegation.ToUpper() == StringTable.TextAt33598Len14())
+						bIsPositiveMatch == true && strNegation.ToUpper() == StringTable.TextAt33598Len14())
 					{
 						retVal = false;
 						break;
