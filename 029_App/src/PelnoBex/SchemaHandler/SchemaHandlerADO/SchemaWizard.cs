@@ -55,6 +55,10 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				{
 					Generate(folder, contextNames == AddItemContext);
 				}
+				catch (CancelWizardException)
+				{
+					retval = wizardResult.wizardResultCancel;
+				}
 				catch (Exception ex)
 				{
 					ExceptionLogger.PublishCATException(ex);
