@@ -217,9 +217,9 @@ namespace BaseServices.Tests
             MetaDataHelper.CreateSettingsTable(connections.Rows[0]);
             Assert.Equal(new object[] { "kept" }, Query(connectionString, "SELECT * FROM CatSettings"));
 
-            Assert.True(ConnectionItemHelper.IsValidADOCOnnectionString(connectionString));
-            Assert.False(ConnectionItemHelper.IsValidADOCOnnectionString(""));
-            Assert.False(ConnectionItemHelper.IsValidADOCOnnectionString("nowhere"));
+            Assert.True(ConnectionItemHelper.IsValidADOConnectionString(connectionString));
+            Assert.False(ConnectionItemHelper.IsValidADOConnectionString(""));
+            Assert.False(ConnectionItemHelper.IsValidADOConnectionString("nowhere"));
             ParamCache.InitCache();
             Assert.Equal("", ConnectionItemHelper.GetPrimaryADOConnectionString());
         }

@@ -132,7 +132,7 @@ namespace PelnoBex.BaseServices.ConnectionItem
 		/// <summary>
 		/// False for a string that is empty or no connection string.
 		/// </summary>
-		public static bool IsValidADOCOnnectionString(string connectionString)
+		public static bool IsValidADOConnectionString(string connectionString)
 		{
 			try
 			{

@@ -46,7 +46,7 @@ namespace PelnoBex.BaseServices.UserControls
 			{
 				// Base values must be read from the node before the lookups below, which only see
 				// properties read here.
-				GetBaseControlPropertyValuesFromXML(XmlAttributesButtonNode);
+				LoadControlTagValues(XmlAttributesButtonNode);
 				SetCurrentControlPropertyValuesFromXML();
 			}
 			return;
@@ -80,43 +80,43 @@ namespace PelnoBex.BaseServices.UserControls
 		private void SetCurrentControlPropertyValuesFromXML()
 		{
 			//  Set the value of the child control(s)
-			if(PropertyExists(StringTable.DecodeSegment2246_8()))
+			if(ControlTagExists(StringTable.DecodeSegment2246_8()))
 			{
 				cmdAttrButton.Text = GetControlTagValueString(StringTable.DecodeSegment2246_8());
 			}
-			if(PropertyExists(StringTable.DecodeAt2092Length14()))
+			if(ControlTagExists(StringTable.DecodeAt2092Length14()))
 			{
-				this.Enabled = GetControlTagValueBool(StringTable.DecodeAt2092Length14());
+				this.Enabled = GetControlTagValueBoolean(StringTable.DecodeAt2092Length14());
 			}
-			if(PropertyExists(StringTable.DecodeAt1844Length18()))
+			if(ControlTagExists(StringTable.DecodeAt1844Length18()))
 			{
-				this.Left = GetControlTagValueLong(StringTable.DecodeAt1844Length18());
+				this.Left = GetControlTagValueInt(StringTable.DecodeAt1844Length18());
 			}
-			if(PropertyExists(StringTable.DecodeAt61252Length18()))
+			if(ControlTagExists(StringTable.DecodeAt61252Length18()))
 			{
-				this.Top = GetControlTagValueLong(StringTable.DecodeAt61252Length18());
+				this.Top = GetControlTagValueInt(StringTable.DecodeAt61252Length18());
 			}
-			if(PropertyExists(StringTable.DecodeAt296Length8()))
+			if(ControlTagExists(StringTable.DecodeAt296Length8()))
 			{
 				this.Name = GetControlTagValueString(StringTable.DecodeAt296Length8());
 			}
-			if(PropertyExists(StringTable.DecodeAt442Length10()))
+			if(ControlTagExists(StringTable.DecodeAt442Length10()))
 			{
-				this.Width = GetControlTagValueLong(StringTable.DecodeAt442Length10());
+				this.Width = GetControlTagValueInt(StringTable.DecodeAt442Length10());
 			}
-			if(PropertyExists(StringTable.DecodeAt362Length10()))
+			if(ControlTagExists(StringTable.DecodeAt362Length10()))
 			{
-				this.Height = GetControlTagValueLong(StringTable.DecodeAt362Length10());
+				this.Height = GetControlTagValueInt(StringTable.DecodeAt362Length10());
 			}
 			// The tag is left alone in the workbench, matching the default step, so the designer
 			// keeps its own tag value.
-			if(PropertyExists(StringTable.DecodeAt21512Length6()) && !InWorkBench)
+			if(ControlTagExists(StringTable.DecodeAt21512Length6()) && !InWorkBench)
 			{
 				this.Tag = GetControlTagValueString(StringTable.DecodeAt21512Length6());
 			}
-			if(PropertyExists(StringTable.DecodeAt42416Length14()))
+			if(ControlTagExists(StringTable.DecodeAt42416Length14()))
 			{
-				this.Visible = GetControlTagValueBool(StringTable.DecodeAt42416Length14());
+				this.Visible = GetControlTagValueBoolean(StringTable.DecodeAt42416Length14());
 			}
 			return;
 

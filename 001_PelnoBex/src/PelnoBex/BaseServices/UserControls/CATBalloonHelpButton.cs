@@ -90,42 +90,42 @@ namespace PelnoBex.BaseServices.UserControls
 
         private void LoadCustomControlProperties()
         {
-            if (DuplicateChildNodeExists(StringTable.DecodeSegment2246_8()))
+            if (ControlTagExists(StringTable.DecodeSegment2246_8()))
                 this.btn_Help.Text = GetControlTagValueString(StringTable.DecodeSegment2246_8());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt2092Length14()))
+            if (ControlTagExists(StringTable.DecodeAt2092Length14()))
                 this.Enabled = GetControlTagValueBoolean(StringTable.DecodeAt2092Length14());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt1844Length18()))
+            if (ControlTagExists(StringTable.DecodeAt1844Length18()))
                 this.Left = GetControlTagValueInt(StringTable.DecodeAt1844Length18());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt61252Length18()))
+            if (ControlTagExists(StringTable.DecodeAt61252Length18()))
                 this.Top = GetControlTagValueInt(StringTable.DecodeAt61252Length18());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt296Length8()))
+            if (ControlTagExists(StringTable.DecodeAt296Length8()))
                 this.Name = GetControlTagValueString(StringTable.DecodeAt296Length8());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt442Length10()))
+            if (ControlTagExists(StringTable.DecodeAt442Length10()))
                 this.Width = GetControlTagValueInt(StringTable.DecodeAt442Length10());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt362Length10()))
+            if (ControlTagExists(StringTable.DecodeAt362Length10()))
                 this.Height = GetControlTagValueInt(StringTable.DecodeAt362Length10());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt21512Length6()) && (base.InWorkBench == false))
+            if (ControlTagExists(StringTable.DecodeAt21512Length6()) && (base.InWorkBench == false))
                 this.Tag = GetControlTagValueString(StringTable.DecodeAt21512Length6());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt42416Length14()))
+            if (ControlTagExists(StringTable.DecodeAt42416Length14()))
                 this.Visible = GetControlTagValueBoolean(StringTable.DecodeAt42416Length14());
 
             // The three help tags are read after the common ones. A missing tag keeps the empty
             // default.
-            if (DuplicateChildNodeExists(CustomChildTagTypes.HELPCAPTION))
+            if (ControlTagExists(CustomChildTagTypes.HELPCAPTION))
                 this.Caption = GetControlTagValueString(CustomChildTagTypes.HELPCAPTION);
 
-            if (DuplicateChildNodeExists(CustomChildTagTypes.HELPCONTENT))
+            if (ControlTagExists(CustomChildTagTypes.HELPCONTENT))
                 this.Content = GetControlTagValueString(CustomChildTagTypes.HELPCONTENT);
 
-            if (DuplicateChildNodeExists(CustomChildTagTypes.HELPLINK))
+            if (ControlTagExists(CustomChildTagTypes.HELPLINK))
                 this.HelpLink = GetControlTagValueString(CustomChildTagTypes.HELPLINK);
         }
 

@@ -56,7 +56,7 @@ namespace PelnoBex.BaseServices.UserControls
             controlNode = node;
         }
 
-        protected bool DuplicateChildNodeExists(string tagName)
+        protected bool ControlTagExists(string tagName)
         {
             return FindChildTag(tagName) != null;
         }
@@ -82,18 +82,6 @@ namespace PelnoBex.BaseServices.UserControls
         {
             return int.Parse(GetControlTagValueString(tagName).Trim());
         }
-
-        // The same operations under the names that the controls call them by.
-        protected void GetBaseControlPropertyValuesFromXML(XmlNode node) { LoadControlTagValues(node); }
-        protected void InitFromNativeXml(XmlNode node) { LoadControlTagValues(node); }
-        protected void LoadControlNode(XmlNode node) { LoadControlTagValues(node); }
-        protected bool PropertyExists(string tagName) { return DuplicateChildNodeExists(tagName); }
-        protected bool HasTagValueDefined(string tagName) { return DuplicateChildNodeExists(tagName); }
-        protected bool HasAttribute(string tagName) { return DuplicateChildNodeExists(tagName); }
-        protected bool GetControlTagValueBool(string tagName) { return GetControlTagValueBoolean(tagName); }
-        protected bool IsControlTagTrue(string tagName) { return GetControlTagValueBoolean(tagName); }
-        protected int GetControlTagValueLong(string tagName) { return GetControlTagValueInt(tagName); }
-        protected int ParseInteger(string tagName) { return GetControlTagValueInt(tagName); }
 
         /// <summary>
         /// Compares names rather than running an XPath query, as a tag name may hold characters

@@ -133,7 +133,7 @@ namespace PelnoBex.BaseServices.UserControls
             SetControlDefaults();
             if (e != null)
             {
-                base.InitFromNativeXml(e);
+                base.LoadControlTagValues(e);
                 SetControlProperties();
             }
         }
@@ -171,49 +171,49 @@ namespace PelnoBex.BaseServices.UserControls
         {
             try
             {
-                if (HasTagValueDefined(StringTable.DecodeAt2232Length22()))
+                if (ControlTagExists(StringTable.DecodeAt2232Length22()))
                 {
                     CaptionText = GetControlTagValueString(StringTable.DecodeAt2232Length22());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt42402Length28()))
+                if (ControlTagExists(StringTable.DecodeAt42402Length28()))
                 {
-                    CaptionVisible = GetControlTagValueBool(StringTable.DecodeAt42402Length28());
+                    CaptionVisible = GetControlTagValueBoolean(StringTable.DecodeAt42402Length28());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt2092Length14()))
+                if (ControlTagExists(StringTable.DecodeAt2092Length14()))
                 {
-                    this.Enabled = GetControlTagValueBool(StringTable.DecodeAt2092Length14());
+                    this.Enabled = GetControlTagValueBoolean(StringTable.DecodeAt2092Length14());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt1844Length18()))
+                if (ControlTagExists(StringTable.DecodeAt1844Length18()))
                 {
                     this.Left = GetControlTagValueInt(StringTable.DecodeAt1844Length18());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt61252Length18()))
+                if (ControlTagExists(StringTable.DecodeAt61252Length18()))
                 {
                     this.Top = GetControlTagValueInt(StringTable.DecodeAt61252Length18());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt296Length8()))
+                if (ControlTagExists(StringTable.DecodeAt296Length8()))
                 {
                     this.Name = GetControlTagValueString(StringTable.DecodeAt296Length8());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt41958Length16()))
+                if (ControlTagExists(StringTable.DecodeAt41958Length16()))
                 {
-                    ReadOnly = GetControlTagValueBool(StringTable.DecodeAt41958Length16());
+                    ReadOnly = GetControlTagValueBoolean(StringTable.DecodeAt41958Length16());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt442Length10()))
+                if (ControlTagExists(StringTable.DecodeAt442Length10()))
                 {
                     this.Width = GetControlTagValueInt(StringTable.DecodeAt442Length10());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt362Length10()))
+                if (ControlTagExists(StringTable.DecodeAt362Length10()))
                 {
                     this.Height = GetControlTagValueInt(StringTable.DecodeAt362Length10());
                 }                
-                if (HasTagValueDefined(StringTable.DecodeAt21512Length6()))
+                if (ControlTagExists(StringTable.DecodeAt21512Length6()))
                 {
                     this.Tag = GetControlTagValueString(StringTable.DecodeAt21512Length6());
                 }
-                if (HasTagValueDefined(StringTable.DecodeAt42416Length14()))
+                if (ControlTagExists(StringTable.DecodeAt42416Length14()))
                 {
-                    this.Visible = GetControlTagValueBool(StringTable.DecodeAt42416Length14());
+                    this.Visible = GetControlTagValueBoolean(StringTable.DecodeAt42416Length14());
                 }
             }
             catch (Exception ex)
@@ -305,7 +305,7 @@ namespace PelnoBex.BaseServices.UserControls
         /// </summary>
         private void LoadDatasetParams()
         {
-            DataSet ds = new DataSet();
+            DataSet ds;
             try
             {
                 if (ParamCache.GlobalWizardParams.CustomParamExists(StringTable.DecodeAt50588Length30()))
@@ -392,7 +392,6 @@ namespace PelnoBex.BaseServices.UserControls
                 {
                     string targetDirectory = Path.Combine(ParamCache.GlobalWizardParams.FindCustomParam(StringTable.DecodeAt50942Length32()),StringTable.DecodeAt50588Length30());
                     string SchemaFilePath = Path.Combine(targetDirectory,StringTable.DecodeAt50588Length38());
-                    ds = new DataSet();
                     ds = XMLXSDWrapper.LoadDataSetSchemaFromXML(SchemaFilePath);
                     // The file dataset is kept only when nothing is cached; a cached one replaces
                     // it.
@@ -524,119 +523,119 @@ namespace PelnoBex.BaseServices.UserControls
             {
                 DataGridColumnStyle columnStyle;
                 // Null if SetTableStyle did not run before binding.
-                DataGridTableStyle ts1 = dataGridConnectionItems.TableStyles[StringTable.DecodeAt27808Length28()];
+                DataGridTableStyle tableStyle = dataGridConnectionItems.TableStyles[StringTable.DecodeAt27808Length28()];
 					
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt19000Length28()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt19000Length28()];
                 columnStyle.HeaderText = StringTable.DecodeAt3516Length30(); 
                 columnStyle.Width = 355;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt24752Length34()]; 
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt24752Length34()]; 
                 columnStyle.HeaderText = StringTable.DecodeAt24752Length34(); 
                 columnStyle.Width = 0; 
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt25646Length42()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt25646Length42()];
                 columnStyle.HeaderText = StringTable.DecodeAt25646Length42();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt24616Length28()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt24616Length28()];
                 columnStyle.HeaderText = StringTable.DecodeAt84632Length30();
                 columnStyle.Width = 225;
                 columnStyle.ReadOnly = true; 
 					
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt23814Length50()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt23814Length50()];
                 columnStyle.HeaderText = StringTable.DecodeAt23814Length50();
                 columnStyle.Width = 0; 
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt43058Length34()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt43058Length34()];
                 columnStyle.HeaderText = StringTable.DecodeAt43058Length34();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt73832Length34()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt73832Length34()];
                 columnStyle.HeaderText = StringTable.DecodeAt73832Length34();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt21966Length34()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt21966Length34()];
                 columnStyle.HeaderText = StringTable.DecodeAt21966Length34();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt21456Length34()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt21456Length34()];
                 columnStyle.HeaderText = StringTable.DecodeAt21456Length34();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt69952Length34()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt69952Length34()];
                 columnStyle.HeaderText = StringTable.DecodeAt69952Length34();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt14786Length22()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt14786Length22()];
                 columnStyle.HeaderText = StringTable.DecodeAt14786Length22();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt19188Length24()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt19188Length24()];
                 columnStyle.HeaderText = StringTable.DecodeAt19188Length24();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt18010Length36()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt18010Length36()];
                 columnStyle.HeaderText = StringTable.DecodeAt18010Length36();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt61628Length32()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt61628Length32()];
                 columnStyle.HeaderText = StringTable.DecodeAt61628Length32();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt58754Length48()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt58754Length48()];
                 columnStyle.HeaderText = StringTable.DecodeAt58754Length48();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt15472Length32()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt15472Length32()];
                 columnStyle.HeaderText = StringTable.DecodeAt15472Length32();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt52950Length34()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt52950Length34()];
                 columnStyle.HeaderText = StringTable.DecodeAt52950Length34();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt14582Length48()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt14582Length48()];
                 columnStyle.HeaderText = StringTable.DecodeAt14582Length48();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt13558Length34()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt13558Length34()];
                 columnStyle.HeaderText = StringTable.DecodeAt13558Length34();
                 columnStyle.Width = 0;
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt12660Length36()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt12660Length36()];
                 columnStyle.HeaderText = StringTable.DecodeAt12660Length36();
                 columnStyle.Width = 0; 
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt11918Length42()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt11918Length42()];
                 columnStyle.HeaderText = StringTable.DecodeAt11918Length42();
                 columnStyle.Width = 0; 
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt11206Length54()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt11206Length54()];
                 columnStyle.HeaderText = StringTable.DecodeAt11206Length54();
                 columnStyle.Width = 0; 
                 columnStyle.ReadOnly = true; 
 
-                columnStyle = ts1.GridColumnStyles[StringTable.DecodeAt10074Length52()];
+                columnStyle = tableStyle.GridColumnStyles[StringTable.DecodeAt10074Length52()];
                 columnStyle.HeaderText = StringTable.DecodeAt10074Length52();
                 columnStyle.Width = 0; 
                 columnStyle.ReadOnly = true; 
@@ -781,7 +780,7 @@ namespace PelnoBex.BaseServices.UserControls
                         else
                         {
                             string strADOConnectionString = ConnectionItemHelper.GetPrimaryADOConnectionString();
-                            if (!ConnectionItemHelper.IsValidADOCOnnectionString(strADOConnectionString))
+                            if (!ConnectionItemHelper.IsValidADOConnectionString(strADOConnectionString))
                             {
                                 System.Windows.Forms.MessageBox.Show(StringTable.DecodeAt40176Length168(),StringTable.DecodeAt40940Length42());
                                 boolSucceeded = false;

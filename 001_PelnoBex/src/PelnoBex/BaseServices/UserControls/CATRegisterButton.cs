@@ -75,32 +75,32 @@ namespace PelnoBex.BaseServices.UserControls
         {
             // Each property changes only when its child tag is present. A missing tag keeps the
             // default.
-            if (DuplicateChildNodeExists(StringTable.DecodeSegment2246_8()))
+            if (ControlTagExists(StringTable.DecodeSegment2246_8()))
                 this.b_Register.Text = GetControlTagValueString(StringTable.DecodeSegment2246_8());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt2092Length14()))
+            if (ControlTagExists(StringTable.DecodeAt2092Length14()))
                 this.Enabled = GetControlTagValueBoolean(StringTable.DecodeAt2092Length14());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt1844Length18()))
+            if (ControlTagExists(StringTable.DecodeAt1844Length18()))
                 this.Left = GetControlTagValueInt(StringTable.DecodeAt1844Length18());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt61252Length18()))
+            if (ControlTagExists(StringTable.DecodeAt61252Length18()))
                 this.Top = GetControlTagValueInt(StringTable.DecodeAt61252Length18());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt296Length8()))
+            if (ControlTagExists(StringTable.DecodeAt296Length8()))
                 this.Name = GetControlTagValueString(StringTable.DecodeAt296Length8());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt442Length10()))
+            if (ControlTagExists(StringTable.DecodeAt442Length10()))
                 this.Width = GetControlTagValueInt(StringTable.DecodeAt442Length10());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt362Length10()))
+            if (ControlTagExists(StringTable.DecodeAt362Length10()))
                 this.Height = GetControlTagValueInt(StringTable.DecodeAt362Length10());
 
             // The Tag is taken from the node only outside the workbench.
-            if (DuplicateChildNodeExists(StringTable.DecodeAt21512Length6()) && (base.InWorkBench == false))
+            if (ControlTagExists(StringTable.DecodeAt21512Length6()) && (base.InWorkBench == false))
                 this.Tag = GetControlTagValueString(StringTable.DecodeAt21512Length6());
 
-            if (DuplicateChildNodeExists(StringTable.DecodeAt42416Length14()))
+            if (ControlTagExists(StringTable.DecodeAt42416Length14()))
                 this.Visible = GetControlTagValueBoolean(StringTable.DecodeAt42416Length14());
         }
 

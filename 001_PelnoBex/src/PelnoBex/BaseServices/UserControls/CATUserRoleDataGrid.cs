@@ -34,9 +34,9 @@ namespace PelnoBex.BaseServices.UserControls
 
         private System.Windows.Forms.DataGrid dgrdDataView;
         private PageSetupDialog PSD;
-        private bool mobjReadOnly = false;
+        private bool mblnReadOnly = false;
         private string mstrCaptionText = "";
-        private bool mobjCaptionVisible = true;
+        private bool mblnCaptionVisible = true;
         #endregion
 
         #region Class Properties
@@ -66,11 +66,11 @@ namespace PelnoBex.BaseServices.UserControls
         {
             get
             {
-                return mobjCaptionVisible;
+                return mblnCaptionVisible;
             }
             set
             {
-                mobjCaptionVisible = value;
+                mblnCaptionVisible = value;
                 if (dgrdDataView != null)
                     dgrdDataView.CaptionVisible = value;
             }
@@ -82,11 +82,11 @@ namespace PelnoBex.BaseServices.UserControls
         {
             get
             {
-                return mobjReadOnly;
+                return mblnReadOnly;
             }
             set
             {
-                mobjReadOnly = value;
+                mblnReadOnly = value;
 
                 if (dgrdDataView != null)
                     dgrdDataView.ReadOnly = value;
@@ -131,7 +131,7 @@ namespace PelnoBex.BaseServices.UserControls
             // Without a node the control keeps only the defaults set above.
             if (e != null)
             {
-                LoadControlNode(e);
+                LoadControlTagValues(e);
 
                 LoadClassByXmlNode();
             }
@@ -169,49 +169,49 @@ namespace PelnoBex.BaseServices.UserControls
         {
             // Each attribute is applied only when present. Missing attributes keep the values from
             // LoadDefaultValues.
-            if (HasAttribute(StringTable.DecodeAt2232Length22()))
+            if (ControlTagExists(StringTable.DecodeAt2232Length22()))
             {
                 CaptionText = GetControlTagValueString(StringTable.DecodeAt2232Length22());
             }
-            if (HasAttribute(StringTable.DecodeAt42402Length28()))
+            if (ControlTagExists(StringTable.DecodeAt42402Length28()))
             {
-                CaptionVisible = IsControlTagTrue(StringTable.DecodeAt42402Length28());
+                CaptionVisible = GetControlTagValueBoolean(StringTable.DecodeAt42402Length28());
             }
-            if (HasAttribute(StringTable.DecodeAt2092Length14()))
+            if (ControlTagExists(StringTable.DecodeAt2092Length14()))
             {
-                this.Enabled = IsControlTagTrue(StringTable.DecodeAt2092Length14());
+                this.Enabled = GetControlTagValueBoolean(StringTable.DecodeAt2092Length14());
             }
-            if (HasAttribute(StringTable.DecodeAt1844Length18()))
+            if (ControlTagExists(StringTable.DecodeAt1844Length18()))
             {
-                this.Left = ParseInteger(StringTable.DecodeAt1844Length18());
+                this.Left = GetControlTagValueInt(StringTable.DecodeAt1844Length18());
             }
-            if (HasAttribute(StringTable.DecodeAt61252Length18()))
+            if (ControlTagExists(StringTable.DecodeAt61252Length18()))
             {
-                this.Top = ParseInteger(StringTable.DecodeAt61252Length18());
+                this.Top = GetControlTagValueInt(StringTable.DecodeAt61252Length18());
             }
-            if (HasAttribute(StringTable.DecodeAt296Length8()))
+            if (ControlTagExists(StringTable.DecodeAt296Length8()))
             {
                 this.Name = GetControlTagValueString(StringTable.DecodeAt296Length8());
             }
-            if (HasAttribute(StringTable.DecodeAt41958Length16()))
+            if (ControlTagExists(StringTable.DecodeAt41958Length16()))
             {
-                this.ReadOnly = IsControlTagTrue(StringTable.DecodeAt41958Length16());
+                this.ReadOnly = GetControlTagValueBoolean(StringTable.DecodeAt41958Length16());
             }
-            if (HasAttribute(StringTable.DecodeAt442Length10()))
+            if (ControlTagExists(StringTable.DecodeAt442Length10()))
             {
-                this.Width = ParseInteger(StringTable.DecodeAt442Length10());
+                this.Width = GetControlTagValueInt(StringTable.DecodeAt442Length10());
             }
-            if (HasAttribute(StringTable.DecodeAt362Length10()))
+            if (ControlTagExists(StringTable.DecodeAt362Length10()))
             {
-                this.Height = ParseInteger(StringTable.DecodeAt362Length10());
+                this.Height = GetControlTagValueInt(StringTable.DecodeAt362Length10());
             }
-            if (HasAttribute(StringTable.DecodeAt21512Length6()))
+            if (ControlTagExists(StringTable.DecodeAt21512Length6()))
             {
                 this.Tag = GetControlTagValueString(StringTable.DecodeAt21512Length6());
             }
-            if (HasAttribute(StringTable.DecodeAt42416Length14()))
+            if (ControlTagExists(StringTable.DecodeAt42416Length14()))
             {
-                this.Visible = IsControlTagTrue(StringTable.DecodeAt42416Length14());
+                this.Visible = GetControlTagValueBoolean(StringTable.DecodeAt42416Length14());
             }
         }
         /// <summary>
@@ -258,12 +258,12 @@ namespace PelnoBex.BaseServices.UserControls
                 // The SQL lookup is skipped when the primary connection string is not valid,
                 // leaving only the stored or file roles.
                 string _srcstr = ConnectionItemHelper.GetPrimaryADOConnectionString();
-                if (ConnectionItemHelper.IsValidADOCOnnectionString(_srcstr))
+                if (ConnectionItemHelper.IsValidADOConnectionString(_srcstr))
                 {
                     sqlcolle = PullUserRolesFromSQL(_srcstr);
 
                 }
-                DataSet ds = new DataSet();
+                DataSet ds;
                 // A DataSet saved by SaveParameters under this same key wins over the file.
                 // Returning to this page therefore shows the user's earlier edits, not the file
                 // contents.
@@ -274,12 +274,12 @@ namespace PelnoBex.BaseServices.UserControls
                 }
                 else
                 {
-                    string _csvfullpath = Path.Combine(ParamCache.GlobalWizardParams.FindCustomParam(StringTable.DecodeAt50942Length32()),
+                    string _datafolderpath = Path.Combine(ParamCache.GlobalWizardParams.FindCustomParam(StringTable.DecodeAt50942Length32()),
                                         StringTable.DecodeAt17316Length18());
                     // The XSD and XML files both sit in a folder built from a base path parameter
                     // plus the table key.
-                    string _xsdfullpath = Path.Combine(_csvfullpath, StringTable.DecodeAt65276Length26());
-                    string _xmlfullpath = Path.Combine(_csvfullpath, StringTable.DecodeAt17316Length26());
+                    string _xsdfullpath = Path.Combine(_datafolderpath, StringTable.DecodeAt65276Length26());
+                    string _xmlfullpath = Path.Combine(_datafolderpath, StringTable.DecodeAt17316Length26());
                     ds = XMLXSDWrapper.LoadDataSetFromXML(_xmlfullpath, _xsdfullpath);
                 }
 
@@ -383,11 +383,9 @@ namespace PelnoBex.BaseServices.UserControls
             sqlstr.Append(StringTable.DecodeAt39608Length18());
             sqlstr.Append(StringTable.DecodeAt10526Length10());
             sqlstr.Append(StringTable.DecodeAt38948Length18());
-            int _tblexists = 0;
-
             // The first query returns a single count. Zero means there is nothing to pull, so an
             // empty dictionary is returned and the second query never runs.
-            _tblexists = int.Parse(OleDbHelper.ExecuteScalar(connstr, CommandType.Text, sqlstr.ToString()).ToString());
+            int _tblexists = int.Parse(OleDbHelper.ExecuteScalar(connstr, CommandType.Text, sqlstr.ToString()).ToString());
 
             if (_tblexists == 0)
             {
@@ -593,9 +591,7 @@ namespace PelnoBex.BaseServices.UserControls
         public override bool OnNextClick()
         {
             // This page never blocks moving to the next step.
-            bool bRc = true;
-
-            return bRc;
+            return true;
         }
         #endregion
     }
