@@ -324,36 +324,36 @@ namespace PelnoBex.BaseServices.Generator
                 String lv_ConnectionStringSeparator = StringTable.DecodeAt7638Length2();
                 // Every character of the separator string becomes a split point. Joining, however,
                 // uses the whole string.
-                char[] lv_ConnectionStringSeparatorChar = lv_ConnectionStringSeparator.ToCharArray(); ;
+                char[] lv_ConnectionStringSeparatorChar = lv_ConnectionStringSeparator.ToCharArray();
                 String lv_KeyValueSeparator = StringTable.DecodeAt94Length2();
-                char[] lv_KeyValueSeparatorChar = lv_KeyValueSeparator.ToCharArray(); ;
+                char[] lv_KeyValueSeparatorChar = lv_KeyValueSeparator.ToCharArray();
 
                 String[] lv_ConnectionStringArray = lv_Input.Split(lv_ConnectionStringSeparatorChar);
                 for (int i = 0; i < lv_ConnectionStringArray.Length; i++)
                 {
-                    String lv_ConnectionStringArrayValue = lv_ConnectionStringArray.GetValue(i).ToString();
+                    String lv_ConnectionStringArrayValue = lv_ConnectionStringArray[i];
 
-                    String[] lv_string1 = lv_ConnectionStringArrayValue.Split(lv_KeyValueSeparatorChar, 2);
+                    String[] lv_KeyAndValue = lv_ConnectionStringArrayValue.Split(lv_KeyValueSeparatorChar, 2);
                     // A piece without a key-value separator is dropped: an empty piece or a bare
                     // key. A value may itself contain the separator.
-                    if (lv_string1.Length == 2)
+                    if (lv_KeyAndValue.Length == 2)
                     {
 
-                        String lv_Key = lv_string1.GetValue(0).ToString();
-                        String lv_Key_Uper_Case = lv_Key.ToString().ToUpper().Trim();
+                        String lv_Key = lv_KeyAndValue[0];
+                        String lv_Key_Upper_Case = lv_Key.ToUpper().Trim();
 
-                        String lv_Value = lv_string1.GetValue(1).ToString();
-                        if (lv_Key_Uper_Case.Equals(StringTable.DecodeSegment69260_32()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment31578_32()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment30964_38()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment30112_34()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment29798_30()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment29056_36()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment27844_32()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment27596_22()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment27258_12()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment26414_14()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment26414_8()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment26398_30()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment26024_14()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment25830_30()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment25160_16()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment24808_38()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment60546_36()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment23074_30()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment14476_6()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment22100_22()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment21764_16()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment21544_6()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment21380_42()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment19848_14()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment19578_28()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment19212_38()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment18410_32()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment17726_12()) ||
-                            lv_Key_Uper_Case.Equals(StringTable.DecodeSegment17342_26()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment16962_14()))
+                        String lv_Value = lv_KeyAndValue[1];
+                        if (lv_Key_Upper_Case.Equals(StringTable.DecodeSegment69260_32()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment31578_32()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment30964_38()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment30112_34()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment29798_30()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment29056_36()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment27844_32()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment27596_22()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment27258_12()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment26414_14()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment26414_8()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment26398_30()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment26024_14()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment25830_30()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment25160_16()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment24808_38()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment60546_36()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment23074_30()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment14476_6()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment22100_22()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment21764_16()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment21544_6()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment21380_42()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment19848_14()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment19578_28()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment19212_38()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment18410_32()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment17726_12()) ||
+                            lv_Key_Upper_Case.Equals(StringTable.DecodeSegment17342_26()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment16962_14()))
                         {
                             // The separator goes only between kept pairs, so the output never
                             // starts or ends with one.
@@ -366,7 +366,7 @@ namespace PelnoBex.BaseServices.Generator
                     }
                 }
 
-                return lv_Output.ToString();
+                return lv_Output;
             }
             catch (Exception err)
             {
@@ -391,34 +391,34 @@ namespace PelnoBex.BaseServices.Generator
                 string lv_Output = "";
 
                 String lv_ConnectionStringSeparator = StringTable.DecodeAt7638Length2();
-                char[] lv_ConnectionStringSeparatorChar = lv_ConnectionStringSeparator.ToCharArray(); ;
+                char[] lv_ConnectionStringSeparatorChar = lv_ConnectionStringSeparator.ToCharArray();
 
                 String lv_KeyValueSeparator = StringTable.DecodeAt94Length2();
-                char[] lv_KeyValueSeparatorChar = lv_KeyValueSeparator.ToCharArray(); ;
+                char[] lv_KeyValueSeparatorChar = lv_KeyValueSeparator.ToCharArray();
 
                 String[] lv_ConnectionStringArray = lv_Input.Split(lv_ConnectionStringSeparatorChar);
 
                 for (int i = 0; i < lv_ConnectionStringArray.Length; i++)
                 {
-                    String lv_ConnectionStringArrayValue = lv_ConnectionStringArray.GetValue(i).ToString();
+                    String lv_ConnectionStringArrayValue = lv_ConnectionStringArray[i];
 
-                    String[] lv_string = lv_ConnectionStringArrayValue.Split(lv_KeyValueSeparatorChar, 2);
-                    if (lv_string.Length == 2)
+                    String[] lv_KeyAndValue = lv_ConnectionStringArrayValue.Split(lv_KeyValueSeparatorChar, 2);
+                    if (lv_KeyAndValue.Length == 2)
                     {
 
-                        String lv_Key = lv_string.GetValue(0).ToString();
-                        String lv_Key_Uper_Case = lv_Key.ToString().ToUpper().Trim();
+                        String lv_Key = lv_KeyAndValue[0];
+                        String lv_Key_Upper_Case = lv_Key.ToUpper().Trim();
 
-                        String lv_Value = lv_string.GetValue(1).ToString();
+                        String lv_Value = lv_KeyAndValue[1];
 
                         // A key that matches both the username check and a password check would
                         // end up with the password, because that check runs second.
-                        if (lv_Key_Uper_Case.Equals(StringTable.DecodeSegment19848_14()))
+                        if (lv_Key_Upper_Case.Equals(StringTable.DecodeSegment19848_14()))
                         {
                             lv_Value = lv_User_Name;
                         }
 
-                        if (lv_Key_Uper_Case.Equals(StringTable.DecodeSegment21764_16()) || lv_Key_Uper_Case.Equals(StringTable.DecodeSegment21544_6()))
+                        if (lv_Key_Upper_Case.Equals(StringTable.DecodeSegment21764_16()) || lv_Key_Upper_Case.Equals(StringTable.DecodeSegment21544_6()))
                         {
                             lv_Value = lv_User_Password;
                         }
