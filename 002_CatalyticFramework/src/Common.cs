@@ -21,8 +21,7 @@ namespace Catalytic.Framework
                 // A new DateTimeFormatInfo is culture-invariant, so 3 gives "March" whatever the
                 // current culture.
                 DateTimeFormatInfo dtf = new DateTimeFormatInfo();
-                string strTemp = dtf.MonthNames[(theMonth - 1)];
-                strMonth = strTemp;
+                strMonth = dtf.MonthNames[(theMonth - 1)];
             }
             return strMonth;
         }
