@@ -21,8 +21,8 @@ Public Class Template
 
     Dim theDate As New DateTime
     theDate = DateTime.Today
-    Dim theName As String = Generator.Parameters("UserName") & "                    "
-    theName = theName.Substring(0, 20)
+    Dim userName As String = Generator.Parameters("UserName") & "                    "
+    userName = userName.Substring(0, 20)
 
     Generator.WriteLine("// ===============================================================================")
     Generator.Write("// Class Name:   ")
@@ -43,7 +43,7 @@ Public Class Template
     Generator.Write("// ")
     Generator.Write(theDate.ToString("dd-MMM-yyyy"))
     Generator.Write("          ")
-    Generator.Write(theName)
+    Generator.Write(userName)
     Generator.WriteLine(" Initial release")
     Generator.WriteLine("//")
     Generator.WriteLine("// ===============================================================================")
@@ -90,7 +90,7 @@ Public Class Template
     Generator.WriteLine("		}")
     Generator.WriteLine("")
     Generator.WriteLine("		#region Load Methods")
-    Dim Column, ChildColumn, ParentColumn, PKColumn As PelnoBex.SchemaHandler.SchemaHandlerADO.ADOColumn
+    Dim Column, PKColumn As PelnoBex.SchemaHandler.SchemaHandlerADO.ADOColumn
     Dim sep As String
     If Generator.ParametersBooleanWithDefault("GetMethodAvailable", True) Then
       Generator.WriteLine("")
@@ -122,11 +122,11 @@ Public Class Template
       Generator.Write(Generator.Table.PascalCaseName)
       Generator.WriteLine("Entity Load(")
       sep = ""
-      For Each ChildColumn In Generator.Table.PKColumns
+      For Each PKColumn In Generator.Table.PKColumns
         Generator.Write("			")
         Generator.Write(sep)
         Generator.Write("string ")
-        Generator.Write(ChildColumn.PascalCaseName)
+        Generator.Write(PKColumn.PascalCaseName)
         Generator.WriteLine("")
         sep = ", "
       Next
