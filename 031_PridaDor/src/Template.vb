@@ -364,10 +364,7 @@ Public Class Template
       End If
       theCatchString.Append("			}")
     End If
-    Dim xtemplateCode As String
-    xtemplateCode = theCatchString.ToString()
-
-    Return (xtemplateCode)
+    Return theCatchString.ToString()
 
   End Function
 
