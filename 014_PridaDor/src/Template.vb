@@ -6,18 +6,18 @@ Public Class Template
     ''' for the OK button, then one row per child table that is present in Generator.Tables.
     ''' </summary>
     Sub GenerateCode(ByRef Generator As SchemaGenerator)
-        Dim column As ADOColumn, fieldName As String, tableName As String
+        Dim column As ADOColumn, fieldName As String, tableDescription As String
 
         ' Write out the start of the html file
 
-        tableName = Generator.EscapedXML(Generator.Table.FindCustomParamWithDefault("Description", Generator.Table.TableName))
+        tableDescription = Generator.EscapedXML(Generator.Table.FindCustomParamWithDefault("Description", Generator.Table.TableName))
         Generator.WriteLine("<!DOCTYPE HTML PUBLIC ""-//W3C//DTD HTML 4.01 Transitional//EN"" ""http://www.w3.org/TR/html4/loose.dtd"">")
         Generator.WriteLine("<html>")
         Generator.WriteLine("<head>")
         Generator.Write("<title>Help for ")
-        ' tableName is escaped once and reused in the title, the heading and the intro sentence,
-        ' so all three always show the same text.
-        Generator.Write(tableName)
+        ' tableDescription is escaped once and reused in the title, the heading and the intro
+        ' sentence, so all three always show the same text.
+        Generator.Write(tableDescription)
         Generator.WriteLine(" view screen</title>")
         Generator.WriteLine("<meta name=""GENERATOR"" content=""Microsoft Visual Studio .NET 7.1"">")
         Generator.WriteLine("<meta name=ProgId content=VisualStudio.HTML>")
@@ -27,11 +27,11 @@ Public Class Template
         Generator.WriteLine("<body>")
 
         Generator.Write("<h1>")
-        Generator.Write(tableName)
+        Generator.Write(tableDescription)
         Generator.WriteLine(" view screen</h1>")
 
         Generator.Write("This screen allows viewing a single record from the ")
-        Generator.Write(tableName)
+        Generator.Write(tableDescription)
         Generator.WriteLine(" table.")
         Generator.WriteLine("<br/>")
         Generator.WriteLine("<br/>")
