@@ -4,8 +4,8 @@ Imports PelnoBex.SchemaHandler.SchemaHandlerADO
 Public Class Template
 
 Public Sub GenerateCode(ByRef Generator As SchemaGenerator)
-    Dim space20 As String = (Generator.Parameters("UserName") & "                    ")
-    space20 = space20.Substring(0, 20)
+    Dim userName As String = (Generator.Parameters("UserName") & "                    ")
+    userName = userName.Substring(0, 20)
     
     Generator.WriteLine("// ===============================================================================")
     Generator.WriteLine("// Class Name:   ResetPassword")
@@ -22,7 +22,7 @@ Public Sub GenerateCode(ByRef Generator As SchemaGenerator)
     Generator.Write("// ")
     Generator.Write(DateTime.Today.ToString("dd-MMM-yyyy"))
     Generator.Write("          ")
-    Generator.Write(space20)
+    Generator.Write(userName)
     Generator.WriteLine(" Initial release")
     Generator.WriteLine("//")
     Generator.WriteLine("// ===============================================================================")
