@@ -14,9 +14,9 @@ Public Class Template
         Dim colAllListShowCriteria As Boolean = Generator.Table.FindCustomParamBooleanWithDefault("ListShowCriteria", False)
         ' This holds a CSS display value, not a Boolean. It is "none" unless ListShowCriteria is
         ' set, which makes the criteria panel start expanded with "block".
-        Dim blnShowCriteria As String = "none"
+        Dim strCriteriaDisplay As String = "none"
         If colAllListShowCriteria = True Then
-            blnShowCriteria = "block"
+            strCriteriaDisplay = "block"
         End If
 
         Dim colAllListExportCSV As Boolean = Generator.Table.FindCustomParamBooleanWithDefault("ListExportCSV", True)
@@ -28,7 +28,7 @@ Public Class Template
         ' The default web services folder is WS. It forms part of the cascading dropdown service
         ' path.
         Dim strWebServicesDir As String = Generator.ParametersWithDefault("WebServicesDir", "WS")
-        Dim strInner As String = Generator.Table.PascalCaseName
+        Dim strTablePascalCaseName As String = Generator.Table.PascalCaseName
         Dim strAddButtonText As String
         ' This holds the Boolean in its string form, "True" or "False". The two If tests that emit
         ' the border columns convert it back.
@@ -115,7 +115,7 @@ Public Class Template
         Generator.WriteLine(" <tr valign=""top"">")
         Generator.WriteLine(vbTab & vbTab & "<td colspan=""2"">")
         Generator.Write(vbTab & vbTab & vbTab & "<div id=""divListCriteria"" style=""DISPLAY: ")
-        Generator.Write(blnShowCriteria)
+        Generator.Write(strCriteriaDisplay)
         Generator.WriteLine("; WIDTH: 100%; HEIGHT: auto;""> ")
         Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & "<table>")
         Generator.Write(Generator.CodePreservationRegion("CriteriaBeforeControls"))
@@ -267,7 +267,7 @@ Public Class Template
                                 Generator.Write("DropDown"" ServicePath=""~/")
                                 Generator.Write(strWebServicesDir)
                                 Generator.Write("/")
-                                Generator.Write(strInner)
+                                Generator.Write(strTablePascalCaseName)
                                 Generator.Write("AjaxWebService.asmx"" Category=""")
                                 Generator.Write(strCascadeDBColumn)
                                 Generator.WriteLine(""" />")
@@ -469,14 +469,14 @@ Public Class Template
         For Each objColumn In Generator.Table.Columns
             Dim escapedColumnName As String
             Dim escapedColumnNameCode As String
-            Dim booShowColumnInGrid As Boolean
+            Dim blnShowColumnInGrid As Boolean
 
             escapedColumnName = Generator.EscapedXML(objColumn.ColumnName)
             strColumnDisplayType = objColumn.FindCustomParam("ColumnDisplayType")
             strControlType = Generator.GetXMLElement(strColumnDisplayType, "ControlType")
             escapedColumnDescription = Generator.EscapedXML(objColumn.FindCustomParamWithDefault("Description", objColumn.ColumnName))
             Dim columnDateType As String = Generator.GetXMLElement(strColumnDisplayType, "DateControl")
-            booShowColumnInGrid = objColumn.FindCustomParamBooleanWithDefault("ListGrid", True)
+            blnShowColumnInGrid = objColumn.FindCustomParamBooleanWithDefault("ListGrid", True)
 
             escapedColumnNameCode = ""
             ' The column name used in the binding expression is escaped for the language of the
@@ -488,11 +488,11 @@ Public Class Template
                 escapedColumnNameCode = objColumn.ColumnNameEscapedCS
             End If
             If boolUseDBMetaData = True Then
-                booShowColumnInGrid = True
+                blnShowColumnInGrid = True
             End If
             ' When ListGrid is false, the column is still written with visible="false" rather than
             ' dropped, which keeps grid indexes aligned.
-            If booShowColumnInGrid Then
+            If blnShowColumnInGrid Then
                 Generator.Write(vbTab & vbTab & "<asp:TemplateColumn HeaderText=""")
                 Generator.Write(escapedColumnDescription)
                 Generator.Write(""" SortExpression=""")
