@@ -62,7 +62,7 @@ Public Sub GenerateCode(ByRef Generator As SchemaGenerator)
 
         ' Upper-casing the EditSelect value lets the HIDDEN and DISPLAY ONLY tests below match
         ' regardless of how the parameter was cased.
-        SelectCol = ColumnData.FindCustomParam("EditSelect").ToString.ToUpper
+        SelectCol = ColumnData.FindCustomParam("EditSelect").ToUpper
         Dim strColumnDescription As String = Generator.EscapedXML(ColumnData.FindCustomParamWithDefault("Description", ColumnData.ColumnName))
         Dim xmlColumnDisplayType As String = ColumnData.FindCustomParam("ColumnDisplayType")
         Dim strControlType As String = Generator.GetXMLElement(xmlColumnDisplayType, "ControlType")
