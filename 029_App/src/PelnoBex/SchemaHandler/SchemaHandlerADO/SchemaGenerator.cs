@@ -275,7 +275,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				string strProjectTableName = "";
 				bool bIncludeObject;
 
-				DataSet rsMustGenerateTablesRS1 = ParamCache.GlobalWizardParams.LoadMustGenerateTables();
+				DataSet rsMustGenerateTables = ParamCache.GlobalWizardParams.LoadMustGenerateTables();
 
 				DataSet rsExcludedTables1 = (DataSet)ParamCache.GlobalWizardParams.FindCustomParamObject(StringTable.BlobText018());
 
@@ -286,19 +286,19 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				// tables to add.
 				if(rsExcludedTables1 != null)
 				{
-					if(rsMustGenerateTablesRS1 != null && rsMustGenerateTablesRS1.Tables[0].Rows.Count != 0)
+					if(rsMustGenerateTables != null && rsMustGenerateTables.Tables[0].Rows.Count != 0)
 					{
 
 						strProjectTableName = rsExcludedTables1.Tables[0].Rows[0][StringTable.Text6278Len28()].ToString();
 						strTableProjectsInclusionListRecordset = rsExcludedTables1.Tables[0].Rows[0][StringTable.BlobText019()].ToString();
 
-						foreach(DataRow MustGenerateTablesRS1 in rsMustGenerateTablesRS1.Tables[0].Rows)
+						foreach(DataRow rowMustGenerateTable in rsMustGenerateTables.Tables[0].Rows)
 						{
 							bIncludeObject = false;
 
-							if(MustGenerateTablesRS1[StringTable.BlobText020()].ToString().ToUpper()==StringTable.Text19452Len8())
+							if(rowMustGenerateTable[StringTable.BlobText020()].ToString().ToUpper()==StringTable.Text19452Len8())
 							{
-								if(MustGenerateTablesRS1[StringTable.BlobText021()].ToString().ToUpper()==StringTable.BlobText022())
+								if(rowMustGenerateTable[StringTable.BlobText021()].ToString().ToUpper()==StringTable.BlobText022())
 								{
 									// In this pass only the Oracle flag admits this object kind,
 									// and the rule filter runs only for it; in the second pass the
@@ -311,11 +311,11 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 									if(bIncludeObject == true)
 									{
 										bIncludeObject = DerivedIncludeTableExcludeRule(StringTable.Text25300Len4(),
-											MustGenerateTablesRS1[StringTable.Text2620Len18()].ToString());
+											rowMustGenerateTable[StringTable.Text2620Len18()].ToString());
 									}
 
 								}
-								else if(MustGenerateTablesRS1[StringTable.BlobText021()].ToString().ToUpper()==StringTable.BlobText023())
+								else if(rowMustGenerateTable[StringTable.BlobText021()].ToString().ToUpper()==StringTable.BlobText023())
 								{
 									if(bIsAdoEnterprise == true)
 									{
@@ -331,13 +331,13 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 								{
 
 									// The return value is not used here.
-									ParamCache.GlobalWizardParams.FindExcludedTable(MustGenerateTablesRS1[StringTable.Text2620Len18()].ToString());
+									ParamCache.GlobalWizardParams.FindExcludedTable(rowMustGenerateTable[StringTable.Text2620Len18()].ToString());
 
 									rsExcludedTablesNew1 = rsExcludedTables1.Tables[0].NewRow();
-									rsExcludedTablesNew1[StringTable.BlobText024()] = strTableProjectsInclusionListRecordset + StringTable.Text724Len2() + MustGenerateTablesRS1[StringTable.Text2620Len18()].ToString();
+									rsExcludedTablesNew1[StringTable.BlobText024()] = strTableProjectsInclusionListRecordset + StringTable.Text724Len2() + rowMustGenerateTable[StringTable.Text2620Len18()].ToString();
 									rsExcludedTablesNew1[StringTable.Text6278Len28()] = strProjectTableName;
 									rsExcludedTablesNew1[StringTable.BlobText019()] = strTableProjectsInclusionListRecordset;
-									rsExcludedTablesNew1[StringTable.Text2620Len18()] = MustGenerateTablesRS1[StringTable.Text2620Len18()].ToString();
+									rsExcludedTablesNew1[StringTable.Text2620Len18()] = rowMustGenerateTable[StringTable.Text2620Len18()].ToString();
 									rsExcludedTablesNew1[StringTable.BlobText025()] = true;
 									rsExcludedTablesNew1[StringTable.BlobText026()] = true;
 									rsExcludedTablesNew1[StringTable.BlobText027()] = true;
@@ -359,18 +359,18 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				if(rsExcludedTables2 != null)
 				{
 
-					if(rsMustGenerateTablesRS1 != null && rsMustGenerateTablesRS1.Tables[0].Rows.Count != 0)
+					if(rsMustGenerateTables != null && rsMustGenerateTables.Tables[0].Rows.Count != 0)
 					{
 						strProjectTableName = rsExcludedTables2.Tables[0].Rows[0][StringTable.Text6278Len28()].ToString();
 						strTableProjectsInclusionListRecordset = rsExcludedTables2.Tables[0].Rows[0][StringTable.BlobText019()].ToString();
 
-						foreach(DataRow MustGenerateTablesRS1 in rsMustGenerateTablesRS1.Tables[0].Rows)
+						foreach(DataRow rowMustGenerateTable in rsMustGenerateTables.Tables[0].Rows)
 						{
 							bIncludeObject = false;
 
-							if(MustGenerateTablesRS1[StringTable.BlobText030()].ToString().ToUpper()==StringTable.Text19452Len8())
+							if(rowMustGenerateTable[StringTable.BlobText030()].ToString().ToUpper()==StringTable.Text19452Len8())
 							{
-								if(MustGenerateTablesRS1[StringTable.BlobText021()].ToString().ToUpper()==StringTable.BlobText022())
+								if(rowMustGenerateTable[StringTable.BlobText021()].ToString().ToUpper()==StringTable.BlobText022())
 								{
 									if(bIsOracle == true)
 									{
@@ -378,7 +378,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 									}
 
 								}
-								else if(MustGenerateTablesRS1[StringTable.BlobText021()].ToString().ToUpper()==StringTable.BlobText023())
+								else if(rowMustGenerateTable[StringTable.BlobText021()].ToString().ToUpper()==StringTable.BlobText023())
 								{
 									if(bIsAdoEnterprise == true)
 									{
@@ -396,17 +396,17 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 								{
 
 									bIncludeObject = DerivedIncludeTableExcludeRule(StringTable.BlobText031(),
-										MustGenerateTablesRS1[StringTable.Text2620Len18()].ToString());
+										rowMustGenerateTable[StringTable.Text2620Len18()].ToString());
 								}
 
 								if(bIncludeObject == true)
 								{
 
 									rsExcludedTablesNew2 = rsExcludedTables2.Tables[0].NewRow();
-									rsExcludedTablesNew2[StringTable.BlobText024()] = strTableProjectsInclusionListRecordset + StringTable.Text724Len2() + MustGenerateTablesRS1[StringTable.Text2620Len18()].ToString();
+									rsExcludedTablesNew2[StringTable.BlobText024()] = strTableProjectsInclusionListRecordset + StringTable.Text724Len2() + rowMustGenerateTable[StringTable.Text2620Len18()].ToString();
 									rsExcludedTablesNew2[StringTable.Text6278Len28()] = strProjectTableName;
 									rsExcludedTablesNew2[StringTable.BlobText019()] = strTableProjectsInclusionListRecordset;
-									rsExcludedTablesNew2[StringTable.Text2620Len18()] = MustGenerateTablesRS1[StringTable.Text2620Len18()].ToString();
+									rsExcludedTablesNew2[StringTable.Text2620Len18()] = rowMustGenerateTable[StringTable.Text2620Len18()].ToString();
 									rsExcludedTablesNew2[StringTable.BlobText032()] = true;
 									rsExcludedTablesNew2[StringTable.BlobText033()] = true;
 									rsExcludedTables2.Tables[0].Rows.Add(rsExcludedTablesNew2);
@@ -557,29 +557,29 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 					if(objGenerateSolutionRequest.GenerateProjectItems.Count > 1)
 					{
 
-						GenerateProjectRequest GenerateProject1 = (GenerateProjectRequest)objGenerateSolutionRequest.GenerateProjectItems[
+						GenerateProjectRequest objPrimaryProjectRequest = objGenerateSolutionRequest.GenerateProjectItems[
 							objGenerateSolutionRequest.GenerateProjectItems.Count-1];
 
-						string strPrimaryProjectName = GenerateProject1.ProjectName.ToUpper();
+						string strPrimaryProjectName = objPrimaryProjectRequest.ProjectName.ToUpper();
 
-						foreach(GenerateProjectRequest GenerateProject2 in objGenerateSolutionRequest.GenerateProjectItems)
+						foreach(GenerateProjectRequest objProjectRequest in objGenerateSolutionRequest.GenerateProjectItems)
 						{
-							if(GenerateProject2.ParentProjectName.ToUpper()==strPrimaryProjectName)
+							if(objProjectRequest.ParentProjectName.ToUpper()==strPrimaryProjectName)
 							{
-								if(GenerateProject2.ProjectName.ToUpper() != strPrimaryProjectName)
+								if(objProjectRequest.ProjectName.ToUpper() != strPrimaryProjectName)
 								{
 									string strCommand = "";
 									string strArgs = "";
 
 									strArgs = StringTable.BlobText044();
-									strArgs = strArgs + GenerateProject2.CreateProjectFileName;
+									strArgs = strArgs + objProjectRequest.CreateProjectFileName;
 									strArgs = strArgs + StringTable.TextAt17424Len2();
 
 									DTE.ExecuteCommand(strArgs, strCommand);
 
-									Project objNewProject = GetProjectFromName(_soln, GenerateProject2.CreateProjectNodeName);
+									Project objNewProject = GetProjectFromName(_soln, objProjectRequest.CreateProjectNodeName);
 
-									GenerateProject2.Project = objNewProject;
+									objProjectRequest.Project = objNewProject;
 		
 								}
 							}
@@ -635,18 +635,18 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 					if(strIILTeerPath != System.String.Empty)
 					{
 
-						System.Diagnostics.ProcessStartInfo procInfo4 = new System.Diagnostics.ProcessStartInfo(PathCombine(strIILTeerPath,
+						System.Diagnostics.ProcessStartInfo procInfo = new System.Diagnostics.ProcessStartInfo(PathCombine(strIILTeerPath,
 							StringTable.BlobText050()));
-						procInfo4.WindowStyle = System.Diagnostics.ProcessWindowStyle.Hidden;
-						procInfo4.Arguments = StringTable.BlobText051() +
+						procInfo.WindowStyle = System.Diagnostics.ProcessWindowStyle.Hidden;
+						procInfo.Arguments = StringTable.BlobText051() +
 							PathCombine(strProjectFilePath,strSolutionFileGroup+StringTable.BlobText052());
 
 
-						System.Diagnostics.Process procAd4 = System.Diagnostics.Process.Start(procInfo4);
+						System.Diagnostics.Process proc = System.Diagnostics.Process.Start(procInfo);
 
 						// Wait until process completes.
-						procAd4.WaitForExit();
-						procAd4.Dispose();
+						proc.WaitForExit();
+						proc.Dispose();
 
 					}
 				}
