@@ -787,69 +787,69 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 
 				string strTemplateGroup = StringTable.Text6582Len16(); 
 
-				string strCustomTemplateDirectory5 = ParamCache.GlobalWizardParams.FindCustomParam(
+				string strTemplatesCommon = ParamCache.GlobalWizardParams.FindCustomParam(
 					StringTable.TextAt24334Len48());
-				string strCustomTemplateDirectory6 = ParamCache.GlobalWizardParams.FindCustomParam(
+				string strTemplatesADOCommon = ParamCache.GlobalWizardParams.FindCustomParam(
 					StringTable.TextAt20886Len48());
-				string strCustomTemplateDirectory7 = ParamCache.GlobalWizardParams.FindCustomParam(
+				string strTemplatesADONondbpCommon = ParamCache.GlobalWizardParams.FindCustomParam(
 					StringTable.TextAt19600Len48());
 
-				// Directories are checked in order 5, 6, 7 and the last one holding the template
-				// wins. Duplicates of an earlier directory are blanked so the same directory is
-				// not probed twice.
-				if(strCustomTemplateDirectory5 != "")
+				// Directories are checked in the order read above and the last one holding the
+				// template wins. Duplicates of an earlier directory are blanked so the same directory
+				// is not probed twice.
+				if(strTemplatesCommon != "")
 				{
 
-					if(strCustomTemplateDirectory5==strCustomTemplateDirectory6)
+					if(strTemplatesCommon==strTemplatesADOCommon)
 					{
 
-						strCustomTemplateDirectory6= "";
+						strTemplatesADOCommon= "";
 
 					}
 
-					if(strCustomTemplateDirectory5==strCustomTemplateDirectory7)
+					if(strTemplatesCommon==strTemplatesADONondbpCommon)
 					{
 
-						strCustomTemplateDirectory7="";
+						strTemplatesADONondbpCommon="";
 
 					}
 
 					// Check if file exists in directory
-					if(base.TemplateFileExists(TemplatePath,strCustomTemplateDirectory5)==true)
+					if(base.TemplateFileExists(TemplatePath,strTemplatesCommon)==true)
 					{
 
-						strTemplateGroup = strCustomTemplateDirectory5;
+						strTemplateGroup = strTemplatesCommon;
 					}
 				}
 
 
 
-				if(strCustomTemplateDirectory6 != "")
+				if(strTemplatesADOCommon != "")
 				{
 
-					if(strCustomTemplateDirectory6 == strCustomTemplateDirectory7)
+					if(strTemplatesADOCommon == strTemplatesADONondbpCommon)
 					{
 
-						strCustomTemplateDirectory7 = "";
+						strTemplatesADONondbpCommon = "";
 
 					}
 
-					if(base.TemplateFileExists(TemplatePath,strCustomTemplateDirectory6)==true)
+					if(base.TemplateFileExists(TemplatePath,strTemplatesADOCommon)==true)
 					{
 
-						strTemplateGroup = strCustomTemplateDirectory6;
+						strTemplateGroup = strTemplatesADOCommon;
 					}
 
 				}
 
 
-				if(strCustomTemplateDirectory7 != "")
+				if(strTemplatesADONondbpCommon != "")
 				{
 
-					if(base.TemplateFileExists(TemplatePath,strCustomTemplateDirectory7)==true)
+					if(base.TemplateFileExists(TemplatePath,strTemplatesADONondbpCommon)==true)
 					{
 
-						strTemplateGroup = strCustomTemplateDirectory7;
+						strTemplateGroup = strTemplatesADONondbpCommon;
 					}
 				}
 
