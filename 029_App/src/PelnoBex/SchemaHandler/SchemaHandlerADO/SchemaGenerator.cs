@@ -884,7 +884,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				StringTable.TextAt34Len14(),false);
 			bool bIsADODNParameter = ParamCache.GlobalWizardParams.FindCustomParamBooleanWithDefault(
 				StringTable.TextAt470Len22(),false);
-			bool bIsADOENterParameter = ParamCache.GlobalWizardParams.FindCustomParamBooleanWithDefault(
+			bool bIsADOEnterParameter = ParamCache.GlobalWizardParams.FindCustomParamBooleanWithDefault(
 				StringTable.TextAt40118Len24(),false);
 			Solution _soln	= ParamCache.GlobalWizardParams.ApplicationObject.Solution;
 
@@ -952,20 +952,20 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 						}
 
 						Table = (ADOTable)oItem.BoundObject;
-						string strTemplateGroup5 = StringTable.Text6582Len16();
+						string strTemplateGroup = StringTable.Text6582Len16();
 
 						// Later directories override earlier ones, so the last directory holding
 						// the template wins; with none, the default group stays.
-						foreach(string strTemplateGroup in objGenerateSolutionRequest.CustomTemplateDirectories)
+						foreach(string strCustomTemplateDirectory in objGenerateSolutionRequest.CustomTemplateDirectories)
 						{
 
-							if(strTemplateGroup.Length != 0)
+							if(strCustomTemplateDirectory.Length != 0)
 							{
 
-								if(base.TemplateFileExists(TemplatePath,strTemplateGroup)==true)
+								if(base.TemplateFileExists(TemplatePath,strCustomTemplateDirectory)==true)
 								{
 
-									strTemplateGroup5 = strTemplateGroup;
+									strTemplateGroup = strCustomTemplateDirectory;
 								}
 							}
 						}
@@ -986,7 +986,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 						}
 
 
-						bool bIsEvaluatingFileExists = false;
+						bool bKeepExistingFile = false;
 
 						FileInfo ofileinfo = new FileInfo(OutputPath);
 
@@ -996,12 +996,12 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 						{
 							if(ofileinfo.Exists == true)
 							{
-								bIsEvaluatingFileExists = true;
+								bKeepExistingFile = true;
 
 							}
 						}
 
-						if(bIsEvaluatingFileExists==false)
+						if(bKeepExistingFile==false)
 						{
 
 							base.ExecuteTemplate(proj,_soln,ReferencedAssemblies,
@@ -1009,7 +1009,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 								TemplateScope,
 								TemplatePath,
 								OutputPath,
-								strTemplateGroup5,AddThisItemToProject,
+								strTemplateGroup,AddThisItemToProject,
 								FormatDocument);
 
 						}
@@ -1031,10 +1031,10 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 	
 				//**Admin Pages Copy
 
-				string RendererFabricAdmin = 
+				string strAdminPagesOption = 
 					ParamCache.GlobalWizardParams.FindCustomParam(
 					StringTable.TextAt24884Len22());
-				if((bIsAddingReferences == true && RendererFabricAdmin == StringTable.Text4316Len8()) ||
+				if((bIsAddingReferences == true && strAdminPagesOption == StringTable.Text4316Len8()) ||
 					bIsADODNParameter == true)
 				{
 
@@ -1052,7 +1052,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				//** END Admin Pages Copy
 
 
-				if(bIsADOENterParameter == true || bIsADODNParameter == true)
+				if(bIsADOEnterParameter == true || bIsADODNParameter == true)
 				{
 					// Designer files are reparented only for a single project with a non-default
 					// base path.
@@ -1129,8 +1129,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 							DTE.ExecuteCommand(
 								StringTable.TextAt716Len30(),"");	
 
-							string aFileNode = strManifestFile;
-							object varArgIn = System.Convert.ChangeType(aFileNode, System.TypeCode.Object);
+							object varArgIn = strManifestFile;
 							object varArgOut = varArgIn;
 
 
@@ -1151,7 +1150,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				if(bIsAddingReferences == true && strVSBaseFilePath == StringTable.TextAt38690Len8())
 				{
 
-						Project CreateProject = null;
+						Project objStartProject = null;
 
 						// With several projects, the last request flagged primary becomes the
 						// start project; with none flagged, nothing is set.
@@ -1164,7 +1163,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 								if(PrimaryRequest.IsPrimaryProject == true)
 								{
 
-									CreateProject = PrimaryRequest.Project;
+									objStartProject = PrimaryRequest.Project;
 								}
 							}
 
@@ -1172,14 +1171,14 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 						else if(objGenerateSolutionRequest.GenerateProjectItems.Count == 1)
 						{
 
-							CreateProject = objGenerateSolutionRequest.GenerateProjectItems[0].Project;
+							objStartProject = objGenerateSolutionRequest.GenerateProjectItems[0].Project;
 
 						}
 
-						if(CreateProject != null)
+						if(objStartProject != null)
 						{
 
-							base.SetAsStartPage(CreateProject,StringTable.TextAt39312Len24());
+							base.SetAsStartPage(objStartProject,StringTable.TextAt39312Len24());
 
 	
 							base.DirectoryCopy(base.PathCombine(ParamCache.GlobalWizardParams.FindCustomParam(
@@ -1187,7 +1186,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 									base.PathCombine(strProjectFilePath,StringTable.TextAt15456Len6()),
 									true);
 
-							base.AddProjectReferenceDLL(_soln,CreateProject,base.PathCombine(
+							base.AddProjectReferenceDLL(_soln,objStartProject,base.PathCombine(
 								base.PathCombine(strProjectFilePath,StringTable.TextAt15456Len6()),
 								StringTable.TextAt37696Len64()));
 
