@@ -1283,18 +1283,18 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 						string strMethod = rs[StringTable.Text196Len8()].ToString();
 						string strOverwriteRegenerate = rs[StringTable.TextAt13578Len18()].ToString();
 
-						GenerateRequest.OverwriteEnum bOverwriteExisting = GenerateRequest.OverwriteEnum.Default;
+						GenerateRequest.OverwriteEnum eOverwriteExisting = GenerateRequest.OverwriteEnum.Default;
 
 						// Neither match leaves the Default overwrite mode; only NeverOverwrite is
 						// acted on during generation.
 						if(strOverwriteRegenerate.ToUpper() == StringTable.TextAt34984Len6())
 						{
-							bOverwriteExisting = GenerateRequest.OverwriteEnum.AlwaysOverwrite;
+							eOverwriteExisting = GenerateRequest.OverwriteEnum.AlwaysOverwrite;
 						}
 
 						if(strOverwriteRegenerate.ToUpper() == StringTable.TextAt12916Len4())
 						{
-							bOverwriteExisting = GenerateRequest.OverwriteEnum.NeverOverwrite;
+							eOverwriteExisting = GenerateRequest.OverwriteEnum.NeverOverwrite;
 						}
 
 						if(strMethod.ToUpper() == StringTable.TextAt34898Len8())
@@ -1302,40 +1302,40 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 
 							ArrayList arrAttemptedOutputPaths = new ArrayList();
 
-							foreach(ADOTable ADOAdapter in SchemaCache.ADOSchemaReader.Tables)
+							foreach(ADOTable objTable in SchemaCache.ADOSchemaReader.Tables)
 							{
 
-								if(this.LookupEvaluateProjectLevelTask(strFileName, ADOAdapter))
+								if(this.LookupEvaluateProjectLevelTask(strFileName, objTable))
 								{
 									// Strips the template directory plus separator to get a path
 									// relative to the template group.
 									string strScopeTemplatePath = strFileName.Replace(strTemplateDir + StringTable.Text6598Len2(),"");
-									string strOutputCommand = ReplaceTokenArtifactLineTokens(rs[StringTable.TextAt6540Len22()].ToString(),ADOAdapter);
+									string strOutputCommand = ReplaceTokenArtifactLineTokens(rs[StringTable.TextAt6540Len22()].ToString(),objTable);
 
-									string strTemplateCommand2 = ReplaceTokenArtifactLineTokens(rs[StringTable.TextAt34768Len20()].ToString(), ADOAdapter);
+									string strTemplateCommand = ReplaceTokenArtifactLineTokens(rs[StringTable.TextAt34768Len20()].ToString(), objTable);
 	
-									if(strTemplateCommand2.IndexOf(StringTable.TextAt106Len2()) != -1)
+									if(strTemplateCommand.IndexOf(StringTable.TextAt106Len2()) != -1)
 									{
 
-										MessageBox.Show(strTemplateCommand2);
+										MessageBox.Show(strTemplateCommand);
 
 									}
 
-									GenerateRequest GenerateItem5 = new
+									GenerateRequest objGenerateItem = new
 										GenerateRequest(strOutputCommand,strMethod,strScopeTemplatePath,
-										strTemplateCommand2,ADOAdapter,
-										bOverwriteExisting,false);
+										strTemplateCommand,objTable,
+										eOverwriteExisting,false);
 
 
 									// Per table, an output path already added for this artifact
 									// row is skipped, compared case-insensitively, so tables
 									// resolving to the same file produce one request.
-									if(VerifyOutputPath(GenerateItem5.OutputPath,  arrAttemptedOutputPaths) == false)
+									if(VerifyOutputPath(objGenerateItem.OutputPath,  arrAttemptedOutputPaths) == false)
 									{
 
 	
-										objGenerateSolutionRequest.GenerateProjectItems[ProjectName].GenerateItems.Add(GenerateItem5);
-										arrAttemptedOutputPaths.Add(GenerateItem5.OutputPath);
+										objGenerateSolutionRequest.GenerateProjectItems[ProjectName].GenerateItems.Add(objGenerateItem);
+										arrAttemptedOutputPaths.Add(objGenerateItem.OutputPath);
 
 									}
 								}
@@ -1349,13 +1349,13 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 								string strScopeTemplatePath = strFileName.Replace(strTemplateDir + StringTable.Text6598Len2(),"");
 
 								string strOutputCommand = ReplaceTokenArtifactLineTokens(rs[StringTable.TextAt6540Len22()].ToString(),null);
-								string strTemplateCommand2 = ReplaceTokenArtifactLineTokens(rs[StringTable.TextAt34768Len20()].ToString(), null);
+								string strTemplateCommand = ReplaceTokenArtifactLineTokens(rs[StringTable.TextAt34768Len20()].ToString(), null);
 
-								GenerateRequest GenerateItem5 = new GenerateRequest(strOutputCommand,
-									strMethod,strScopeTemplatePath,strTemplateCommand2,null,
-										bOverwriteExisting,false);
+								GenerateRequest objGenerateItem = new GenerateRequest(strOutputCommand,
+									strMethod,strScopeTemplatePath,strTemplateCommand,null,
+										eOverwriteExisting,false);
 									
-								objGenerateSolutionRequest.GenerateProjectItems[ProjectName].GenerateItems.Add(GenerateItem5);
+								objGenerateSolutionRequest.GenerateProjectItems[ProjectName].GenerateItems.Add(objGenerateItem);
 									 
 							}
 						}
@@ -1437,7 +1437,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 					// Clone copies the schema only; matching rows are copied column by column. If
 					// the source table is empty, no table is added and the caller's Tables[0]
 					// throws.
-					DataTable rs5 = SchemaCache.dsArtifacts.Tables[0].Clone();
+					DataTable dtArtifactFiles = SchemaCache.dsArtifacts.Tables[0].Clone();
 					DataRow toRow;
 				
 					foreach (DataRow fromRow in SchemaCache.dsArtifacts.Tables[0].Rows)
@@ -1448,18 +1448,18 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 							fromRow[StringTable.TextAt8522Len24()].ToString()))
 						{
 
-							toRow = rs5.NewRow ();
+							toRow = dtArtifactFiles.NewRow ();
 
 							for (int i = 0; i < numCols; i++)
 							{
 								toRow[i] = fromRow[i];
 							}
 						
-							rs5.Rows.Add (toRow);
+							dtArtifactFiles.Rows.Add (toRow);
 						}	
 					}
 				
-					dsLocal.Tables.Add(rs5);
+					dsLocal.Tables.Add(dtArtifactFiles);
 				}		
 
 			}
@@ -1499,7 +1499,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 			return retVal;
 		}
 
-		private bool LookupEvaluateProjectLevelTask(string strFileLocation, ADOTable ADOAdapter)
+		private bool LookupEvaluateProjectLevelTask(string strFileLocation, ADOTable objTable)
 		{
 
 			// Defaults to true, so a missing rule table or a logged exception lets the item be
@@ -1526,7 +1526,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				bool bDefaultSetting;
 				string strNegation;
 				string strPropertyValue;
-				bool bDefaultPropertyValue;
+				bool bPropertyValue;
 				foreach(DataRowView row in dv)
 				{
 					strTestType = row[StringTable.TextAt4440Len26()].ToString().ToUpper();
@@ -1555,20 +1555,20 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 					bDefaultSetting = ParseBoolean(row[StringTable.Text498Len24()].ToString());
 					strNegation = row[StringTable.TextAt1512Len20()].ToString();
 					strPropertyValue = "";
-					bDefaultPropertyValue = false;
+					bPropertyValue = false;
 				
 					// Table-level conditions read the table's own parameters; with a null table
 					// they fall through to the global wizard parameters instead.
-					if(strTestType == StringTable.TextAt34898Len8() && ADOAdapter != null)
+					if(strTestType == StringTable.TextAt34898Len8() && objTable != null)
 					{
 						if(strConditionType == StringTable.TextAt19438Len14())
 						{
-							bDefaultPropertyValue = ADOAdapter.FindCustomParamBooleanWithDefault(strTargetActionName,
+							bPropertyValue = objTable.FindCustomParamBooleanWithDefault(strTargetActionName,
 								bDefaultSetting);
 						}
 						else
 						{
-							strPropertyValue = ADOAdapter.FindCustomParamWithDefault(strTargetActionName,
+							strPropertyValue = objTable.FindCustomParamWithDefault(strTargetActionName,
 								strDefaultSetting);
 						}
 			
@@ -1577,7 +1577,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 					{
 						if(strConditionType == StringTable.TextAt19438Len14())
 						{
-							bDefaultPropertyValue = ParamCache.GlobalWizardParams.FindCustomParamBooleanWithDefault(
+							bPropertyValue = ParamCache.GlobalWizardParams.FindCustomParamBooleanWithDefault(
 								strTargetActionName, bDefaultSetting);
 						}
 						else
@@ -1596,7 +1596,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 					{
 						// A boolean condition matches only when the looked-up value is true; a
 						// false value makes it a non-match.
-						if(!bDefaultPropertyValue == true)
+						if(!bPropertyValue == true)
 						{
 							bIsPositiveMatch = false;
 						}
@@ -1706,7 +1706,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 
 
 		private string ReplaceTokenArtifactLineTokens(string TokenizedPath, 
-			ADOTable ADOAdaptor)
+			ADOTable objTable)
 		{
 
 			string strLocalTokenizedOutputPath = TokenizedPath;
@@ -1720,14 +1720,14 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 			while(strLookupValue.Length != 0)
 			{
 
-				string strReplaceValue5 = ParamCache.GlobalWizardParams.FindCustomParam(
+				string strReplaceValue = ParamCache.GlobalWizardParams.FindCustomParam(
 					strLookupValue);
 
 
 				strLocalTokenizedOutputPath = strLocalTokenizedOutputPath.Replace(
 					StringTable.TextAt9562Len30() + 
 					strLookupValue + StringTable.TextAt32470Len8(),
-					strReplaceValue5);
+					strReplaceValue);
 
 				strLookupValue = SearchTokenScope(strLocalTokenizedOutputPath, 
 					StringTable.TextAt9566Len22());
@@ -1735,7 +1735,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 
 			// Table-scoped tokens are only resolvable with a table; without one they are left in
 			// the path and the user is shown a message.
-			if(ADOAdaptor != null)
+			if(objTable != null)
 			{
 				strLookupValue = SearchTokenScope(strLocalTokenizedOutputPath,
 					StringTable.TextAt8312Len18());
@@ -1743,13 +1743,13 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 				while(strLookupValue.Length != 0)
 				{
 
-					string strReplaceValue4 = ADOAdaptor.FindCustomParam(
+					string strReplaceValue = objTable.FindCustomParam(
 						strLookupValue);
 
 					strLocalTokenizedOutputPath = strLocalTokenizedOutputPath.Replace(
 						StringTable.TextAt8308Len26() + 
 						strLookupValue + StringTable.TextAt32470Len8(),
-						strReplaceValue4);
+						strReplaceValue);
 
 					strLookupValue = SearchTokenScope(strLocalTokenizedOutputPath, 
 						StringTable.TextAt8312Len18());
@@ -1779,26 +1779,26 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 		{
 			string SearchValue = "";
 
-			string FindString1 = StringTable.TextAt5706Len4() 
+			string ScopeMarker = StringTable.TextAt5706Len4() 
 				+ Scope + StringTable.TextAt8330Len4();
-			string FindString2 = StringTable.TextAt32470Len8();
+			string ClosingMarker = StringTable.TextAt32470Len8();
 		
 
 			// Returns the text between the first scope marker and the next closing marker after
 			// it, or an empty string when either is absent. Only the first token is found; the
 			// callers loop to get the rest.
-			int intPosition1 = SearchName.IndexOf(FindString1);
+			int intStart = SearchName.IndexOf(ScopeMarker);
 
-			if(intPosition1 != -1)
+			if(intStart != -1)
 			{
-				intPosition1 = intPosition1 + FindString1.Length;
+				intStart = intStart + ScopeMarker.Length;
 
-				int intPosition11 = SearchName.IndexOf(FindString2,intPosition1);
+				int intEnd = SearchName.IndexOf(ClosingMarker,intStart);
 
-				if(intPosition11 != -1)
+				if(intEnd != -1)
 				{
 
-					SearchValue = SearchName.Substring(intPosition1, (intPosition11-intPosition1));
+					SearchValue = SearchName.Substring(intStart, (intEnd-intStart));
 
 
 				}
@@ -1813,7 +1813,7 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 		/// Returns false only for the listed table names under the two known filters; any other
 		/// filter includes everything.
 		/// </summary>
-		private bool DerivedIncludeTableExcludeRule(string strFilteredParm, string strTableSchemaIndexComponent)
+		private bool DerivedIncludeTableExcludeRule(string strFilteredParm, string strTableName)
 		{
 			bool retVal = true;
 
@@ -1821,17 +1821,17 @@ namespace PelnoBex.SchemaHandler.SchemaHandlerADO
 
 			if(strFilter == StringTable.TextAt1160Len4())
 			{
-				if(strTableSchemaIndexComponent.ToLower() == StringTable.TextAt28866Len24())
+				if(strTableName.ToLower() == StringTable.TextAt28866Len24())
 				{
 					retVal = false;
 				}
 			}
 			else if(strFilter == StringTable.TextAt28062Len8())
 			{
-				string strTableName = strTableSchemaIndexComponent.ToLower();
+				string strLowerTableName = strTableName.ToLower();
 
-				if(strTableName == StringTable.TextAt2574Len14() || 
-					strTableName == StringTable.TextAt28866Len24())
+				if(strLowerTableName == StringTable.TextAt2574Len14() || 
+					strLowerTableName == StringTable.TextAt28866Len24())
 				{
 					retVal = false;
 				}
