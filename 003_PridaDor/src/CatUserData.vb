@@ -6,8 +6,8 @@ Public Class Template
 	' ===============================================================================================================
     Public Sub GenerateCode(ByRef Generator As SchemaGenerator)
 		' ===============================================================================================================
-		Dim strDateAndUser As String = Generator.Parameters("UserName") & "                    "
-		strDateAndUser = strDateAndUser.Substring(0, 20)
+		Dim strUser As String = Generator.Parameters("UserName") & "                    "
+		strUser = strUser.Substring(0, 20)
 		
 		Dim ProjectDb As String = Generator.Parameters("ADONETDatabaseClient")
 		If ProjectDb = "SqlClient" Then ProjectDb = "Sql"
@@ -36,7 +36,7 @@ Public Class Template
 		Generator.WriteLine("// Date         Build#  By                   Modifications")
 		Generator.WriteLine("// ===============================================================================")
 		Generator.Write("// "): Generator.Write(DateTime.Today.ToString("dd-MMM-yyyy"))
-		Generator.Write("          "): Generator.Write(strDateAndUser): Generator.WriteLine(" Initial release")
+		Generator.Write("          "): Generator.Write(strUser): Generator.WriteLine(" Initial release")
 		Generator.WriteLine("//")
 		Generator.WriteLine("// ===============================================================================")
 		Generator.WriteLine("")
@@ -613,8 +613,7 @@ Public Class Template
 			strStandardCatchBlock.Append("			}")
 		End If
 		
-		Dim strReturn As String = strStandardCatchBlock.ToString()
-		Return strReturn
+		Return strStandardCatchBlock.ToString()
 		
 	End Function
 	
