@@ -13,7 +13,7 @@ Public Class Template
     ''' </summary>
     Public Sub GenerateCode(ByRef Generator As PelnoBex.SchemaHandler.SchemaHandlerADO.SchemaGenerator)
 
-        Dim strDBType As String
+        Dim strDbType As String
 
         Dim strUser As String
 
