@@ -366,7 +366,7 @@ Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTa
 End If
 Generator.WriteLine(vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "")
 Generator.WriteLine(vbTab & vbTab & vbTab & "this.menuViews.Text = ""Views"";")
-Dim intLow As Integer
+Dim intIndex As Integer
 ' With no views, the Views item is still created and added to Database Listings, but it is
 ' disabled and has no children.
 If intViews = 0 Then
@@ -374,7 +374,7 @@ Generator.WriteLine(vbTab & vbTab & vbTab & "this.menuViews.Enabled = false;")
 Else
 ' Views are numbered from 0 inside menuViews, in Generator.Tables order, using the same "VIEW"
 ' test as the AddRange above so the positions line up.
-intLow = 0
+intIndex = 0
 For Each objTable In Generator.Tables
 	If objTable.TableType = "VIEW" AndAlso Not objTable.IsExcluded Then
 ' View display names are derived the same way as table names, and they feed the menu text here.
@@ -387,7 +387,7 @@ Generator.WriteLine(vbTab & vbTab & vbTab & "// ")
 Generator.Write(vbTab & vbTab & vbTab & "this.menu")
 Generator.Write(objTable.PascalCaseName)
 Generator.Write(".Index = ")
-Generator.Write(CStr(intLow))
+Generator.Write(CStr(intIndex))
 Generator.WriteLine(";")
 Generator.Write(vbTab & vbTab & vbTab & "this.menu")
 Generator.Write(objTable.PascalCaseName)
@@ -399,7 +399,7 @@ Generator.Write(objTable.PascalCaseName)
 Generator.Write(".Click += new System.EventHandler(this.menu")
 Generator.Write(objTable.PascalCaseName)
 Generator.WriteLine("Click);")
-intLow += 1
+intIndex += 1
 	End If
 Next
 End If
@@ -407,7 +407,7 @@ Generator.WriteLine(vbTab & vbTab & vbTab & "")
 ' Index restarts at 0 because it is the position within the parent submenu, and tables and views
 ' have separate parents. Three tables get 0, 1 and 2 no matter how many views were numbered
 ' before.
-intLow = 0
+intIndex = 0
 For Each objTable In Generator.Tables
 	If Not objTable.IsExcluded Then
 	If objTable.TableType = "TABLE" Then
@@ -420,7 +420,7 @@ Generator.WriteLine(vbTab & vbTab & vbTab & "// ")
 Generator.Write(vbTab & vbTab & vbTab & "this.menu")
 Generator.Write(objTable.PascalCaseName)
 Generator.Write(".Index = ")
-Generator.Write(CStr(intLow))
+Generator.Write(CStr(intIndex))
 Generator.WriteLine(";")
 Generator.Write(vbTab & vbTab & vbTab & "this.menu")
 Generator.Write(objTable.PascalCaseName)
@@ -432,7 +432,7 @@ Generator.Write(objTable.PascalCaseName)
 Generator.Write(".Click += new System.EventHandler(this.menu")
 Generator.Write(objTable.PascalCaseName)
 Generator.WriteLine("Click);")
-intLow += 1
+intIndex += 1
 	End If
 	End If
 Next
