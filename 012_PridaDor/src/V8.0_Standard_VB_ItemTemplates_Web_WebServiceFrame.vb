@@ -4,7 +4,7 @@ Imports PelnoBex.SchemaHandler.SchemaHandlerADO
 
 Public Class Template
     Public Sub GenerateCode(ByRef Generator As SchemaGenerator)
-        Dim WebServiceFrameName As Object
+        Dim WebServiceFrameName As String
         Dim Description As String
 
 
@@ -13,7 +13,7 @@ Public Class Template
         WebServiceFrameName = Generator.Table.PascalCaseName + "WebServiceFrame.aspx"
         ' The description falls back to the table name and is reused as the generated tab caption.
         Description = Generator.EscapedXML(Generator.Table.FindCustomParamWithDefault("Description", Generator.Table.TableName))
-        AddMenuRecord(Generator, Description, CStr(WebServiceFrameName))
+        AddMenuRecord(Generator, Description, WebServiceFrameName)
 
         '**************************************************************************
         '*  Class:      WebServiceFrame.aspx.cs
@@ -139,60 +139,60 @@ Public Class Template
 
 
     Public Sub AddMenuRecord(ByRef Generator As SchemaGenerator, ByVal Description As String, ByVal PageName As String)
-        Dim ChildCatColumn As ADOColumn
-        Dim ChildCatXML As String = ""
-        Dim TableName As String = ""
+        Dim Column As ADOColumn
+        Dim ListLoadStateXML As String = ""
+        Dim RequiredFields As String = ""
         Dim SourceTable As String = ""
         Dim SourceColumn As String = ""
         Dim MenuId As String
-        Dim e As EntityDomain
+        Dim MenuEntity As EntityDomain
 
         ' Any exception here is swallowed. The menu record is then not added, but the page code is
         ' still generated.
         Try
-            For Each ChildCatColumn In Generator.Table.Columns
-                ChildCatXML = ChildCatColumn.FindCustomParam("ListLoadState")
-                SourceTable = Generator.GetXMLElement(ChildCatXML, "StateSourceTable")
-                SourceColumn = Generator.GetXMLElement(ChildCatXML, "StateSourceColumn")
-                If Generator.GetXMLElement(ChildCatXML, "EnableMenuFilter") = "True" Then
+            For Each Column In Generator.Table.Columns
+                ListLoadStateXML = Column.FindCustomParam("ListLoadState")
+                SourceTable = Generator.GetXMLElement(ListLoadStateXML, "StateSourceTable")
+                SourceColumn = Generator.GetXMLElement(ListLoadStateXML, "StateSourceColumn")
+                If Generator.GetXMLElement(ListLoadStateXML, "EnableMenuFilter") = "True" Then
                     ' Filters whose source is this table's own child relationship are left out of
                     ' the menu filter list.
                     If Not IsTableSelfReferenced(Generator, SourceTable, SourceColumn) = True Then
                         ' This builds a list like "dbo.State.StateId,dbo.City.CityId," with one
                         ' entry for each column whose ListLoadState enables a menu filter.
-                        TableName = TableName + SourceTable + "." + SourceColumn + ","
+                        RequiredFields = RequiredFields + SourceTable + "." + SourceColumn + ","
                     End If
                 End If
             Next
             ' This drops the trailing comma. If no filters were found, the list stays empty.
-            If TableName.Length > 1 Then
-                TableName = TableName.Substring(0, TableName.Length - 1)
+            If RequiredFields.Length > 1 Then
+                RequiredFields = RequiredFields.Substring(0, RequiredFields.Length - 1)
             End If
 
-            e = Generator.GlobalEntities.GetEntity("MENU", 104)
-            MenuId = e.GetAttribute("MenuId")
+            MenuEntity = Generator.GlobalEntities.GetEntity("MENU", 104)
+            MenuId = MenuEntity.GetAttribute("MenuId")
 
             ' The menu points to WebServicesDir joined to the page name with a backslash.
             Generator.AddMenuRecord(MenuId, Description, "treeview\File32.gif", Generator.Table.ConnectionName, Generator.Parameters("NameSpace"), True,
-                Generator.Parameters("WebServicesDir") + "\" + PageName, TableName)
+                Generator.Parameters("WebServicesDir") + "\" + PageName, RequiredFields)
         Catch
         End Try
 
     End Sub
 
     Public Function IsTableSelfReferenced(ByRef Generator As SchemaGenerator, ByVal TableName As String, ByVal ColumnName As String) As Boolean
-        Dim pk As PelnoBex.SchemaHandler.SchemaHandlerADO.ADORelationship
-        Dim _pkColumn As PelnoBex.SchemaHandler.SchemaHandlerADO.ADORelationshipColumn
+        Dim Relationship As PelnoBex.SchemaHandler.SchemaHandlerADO.ADORelationship
+        Dim RelationshipColumn As PelnoBex.SchemaHandler.SchemaHandlerADO.ADORelationshipColumn
         Dim _result As Boolean = False
 
-        For Each pk In Generator.Table.ChildRelationships
+        For Each Relationship In Generator.Table.ChildRelationships
             ' The source table is compared in "schema.table" form, so StateSourceTable must be
             ' schema-qualified to match.
-            If pk.FKSchema & "." & pk.FKTableName = TableName Then
+            If Relationship.FKSchema & "." & Relationship.FKTableName = TableName Then
                 ' Only the first relationship column is compared, so a composite key matches on
                 ' its first column alone.
-                _pkColumn = pk.RelationshipColumns.Item(0)
-                If _pkColumn.PKColumnName = ColumnName Then
+                RelationshipColumn = Relationship.RelationshipColumns.Item(0)
+                If RelationshipColumn.PKColumnName = ColumnName Then
                     _result = True
                 End If
             End If
