@@ -63,7 +63,7 @@ Public Class TemplateFixture
         Do Until File.Exists(Path.Combine(root, "PelnoBex.sln"))
             root = Path.GetDirectoryName(root)
         Loop
-        params.AddCustomParam(App.Resources.StringTable.TextAt24334Len48(), Path.Combine(root, part, "src"))
+        params.AddCustomParam(App.Resources.StringTable.TextAt24334Len48(), Path.Combine(root, part))
 
         SchemaCache.ADOSchemaReader = Schema
         SchemaCache.GlobalEntities = New Entities(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Entities.xml"))

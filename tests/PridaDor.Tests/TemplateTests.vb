@@ -22,39 +22,39 @@ Public Class TemplateTests
     End Sub
 
     <Theory>
-    <InlineData("003_PridaDor", "CatUserData.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web.Data")>
-    <InlineData("004_PridaDor", "AddDialog.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""AddDialog.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.AddDialog"" %>")>
-    <InlineData("005_PridaDor", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
-    <InlineData("006_PridaDor", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
-    <InlineData("007_PridaDor", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
-    <InlineData("008_PridaDor", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog", "Public IframeHTML As String", "Public Property DialogTitle() As String", "If Not (Request(""ScreenName"") Is Nothing) AndAlso Not (Request(""ScreenName"").Length = 0) Then")>
-    <InlineData("009_PridaDor", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
-    <InlineData("010_PridaDor", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;", "ViewScript += ""ShowResourceViewPopup('View Resource','ResourceID','"" + HttpUtility.JavaScriptStringEncode(txtOriginalValueResourceId.Text) + ""');"";")>
-    <InlineData("011_PridaDor", "CatResourceTypeBrowse.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web", "imgTypeImageSQL += "" WHERE [ResourceTypeId] = "" + int.Parse(strResourceTypeID);")>
-    <InlineData("012_PridaDor", "V8.0_Standard_VB_ItemTemplates_Web_WebServiceFrame.vb", "customer", "'*  Class:      CustomerWebServiceFrame.aspx.cs", "Imports Orders.Web.Business")>
-    <InlineData("013_PridaDor", "Template.vb", "customer", "<title>Help for Our customers edit screen</title>", "customer_id:", "OrderLine grid:")>
-    <InlineData("014_PridaDor", "Template.vb", "customer", "<title>Help for Our customers view screen</title>", "customer_id:", "OrderLine grid:")>
-    <InlineData("015_PridaDor", "Template.cs", Nothing, "<%@ Page language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""ResetPassword.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ResetPassword"" %>")>
-    <InlineData("016_PridaDor", "template.vb", Nothing, "<%@ Control CodeFile=""TreePopup.ascx.vb"" Language=""VB"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopup"" %>")>
-    <InlineData("017_PridaDor", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web",
+    <InlineData("003_PridaDor/src", "CatUserData.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web.Data")>
+    <InlineData("004_PridaDor/src", "AddDialog.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""AddDialog.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.AddDialog"" %>")>
+    <InlineData("005_PridaDor/src", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
+    <InlineData("006_PridaDor/src", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
+    <InlineData("007_PridaDor/src", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
+    <InlineData("008_PridaDor/src", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog", "Public IframeHTML As String", "Public Property DialogTitle() As String", "If Not (Request(""ScreenName"") Is Nothing) AndAlso Not (Request(""ScreenName"").Length = 0) Then")>
+    <InlineData("009_PridaDor/src", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
+    <InlineData("010_PridaDor/src", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;", "ViewScript += ""ShowResourceViewPopup('View Resource','ResourceID','"" + HttpUtility.JavaScriptStringEncode(txtOriginalValueResourceId.Text) + ""');"";")>
+    <InlineData("011_PridaDor/src", "CatResourceTypeBrowse.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web", "imgTypeImageSQL += "" WHERE [ResourceTypeId] = "" + int.Parse(strResourceTypeID);")>
+    <InlineData("012_PridaDor/src", "V8.0_Standard_VB_ItemTemplates_Web_WebServiceFrame.vb", "customer", "'*  Class:      CustomerWebServiceFrame.aspx.cs", "Imports Orders.Web.Business")>
+    <InlineData("013_PridaDor/src", "Template.vb", "customer", "<title>Help for Our customers edit screen</title>", "customer_id:", "OrderLine grid:")>
+    <InlineData("014_PridaDor/src", "Template.vb", "customer", "<title>Help for Our customers view screen</title>", "customer_id:", "OrderLine grid:")>
+    <InlineData("015_PridaDor/src", "Template.cs", Nothing, "<%@ Page language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""ResetPassword.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ResetPassword"" %>")>
+    <InlineData("016_PridaDor/src", "template.vb", Nothing, "<%@ Control CodeFile=""TreePopup.ascx.vb"" Language=""VB"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopup"" %>")>
+    <InlineData("017_PridaDor/src", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web",
         "private Boolean NoUserError { get { return Convert.ToBoolean(ViewState[""NoUserError""]); } set { ViewState[""NoUserError""] = value; } }",
         "lblMessage.Text =  ""Password for '"" + HttpUtility.HtmlEncode(UserName) + ""' has been reset to: "" + NewPassword + ""<br>Click 'OK' to return to User edit screen"";")>
-    <InlineData("018_PridaDor", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web", "If Not (dsMenu Is Nothing) AndAlso Not (dsMenu.Tables.Count = 0) Then")>
-    <InlineData("019_PridaDor", "ImageUpload.aspx.generator.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""ImageUpload.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ImageUpload"" %>")>
-    <InlineData("020_PridaDor", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web",
+    <InlineData("018_PridaDor/src", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web", "If Not (dsMenu Is Nothing) AndAlso Not (dsMenu.Tables.Count = 0) Then")>
+    <InlineData("019_PridaDor/src", "ImageUpload.aspx.generator.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""ImageUpload.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ImageUpload"" %>")>
+    <InlineData("020_PridaDor/src", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web",
         "public string strIframeHTML;", "if (!string.IsNullOrEmpty(Title))",
         "if (!string.IsNullOrEmpty(PageURL) && Uri.TryCreate(PageURL, UriKind.RelativeOrAbsolute, out PageUri) && (!PageUri.IsAbsoluteUri || PageUri.Scheme == Uri.UriSchemeHttp || PageUri.Scheme == Uri.UriSchemeHttps))")>
-    <InlineData("021_PridaDor", "HelpInfo.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""HelpInfo.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.HelpInfo"" %>")>
-    <InlineData("022_PridaDor", "Template.vb", "customer", "<%@ MasterType TypeName=""Orders.Web.CATBaseMaster"" %>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" cssclass=""LabelStyle"">customer_id:</asp:Label>",
+    <InlineData("021_PridaDor/src", "HelpInfo.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""HelpInfo.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.HelpInfo"" %>")>
+    <InlineData("022_PridaDor/src", "Template.vb", "customer", "<%@ MasterType TypeName=""Orders.Web.CATBaseMaster"" %>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" cssclass=""LabelStyle"">customer_id:</asp:Label>",
         "<asp:Label id=""lblLabelName"" runat=""server"" cssclass=""LabelStyle"">Name &amp; &quot;nick&quot;:</asp:Label>")>
-    <InlineData("023_PridaDor", "Template.vb", Nothing, "' Project Name: Order desk", "Namespace Orders.Web")>
-    <InlineData("024_PridaDor", "Template.cs", Nothing, "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""Login.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.Login"" %>")>
-    <InlineData("025_PridaDor", "Template.vb", "customer", "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" AutoEventWireup=""false"" CodeFile=""CustomerView.aspx.vb"" Inherits=""Orders.Web.CustomerView""%>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" CssClass=""LabelStyle"">customer_id:</asp:Label>")>
-    <InlineData("026_PridaDor", "Template.vb", Nothing, "<%@ Control Language=""VB"" AutoEventWireup=""false"" CodeFile=""RolesEdit.ascx.vb"" Inherits=""Orders.Web.RolesEdit"" TargetSchema=""http://schemas.microsoft.com/intellisense/ie5"" %>")>
-    <InlineData("027_PridaDor", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
-    <InlineData("028_PridaDor", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
-    <InlineData("030_PridaDor", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
-    <InlineData("031_PridaDor", "Template.vb", "customer", "// Class Name:   CustomerWebService.cs", "return CustomerBusiness.Load(""OrdersConnectionConnectionString"", CustomerId, withChildren);")>
+    <InlineData("023_PridaDor/src", "Template.vb", Nothing, "' Project Name: Order desk", "Namespace Orders.Web")>
+    <InlineData("024_PridaDor/src", "Template.cs", Nothing, "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""Login.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.Login"" %>")>
+    <InlineData("025_PridaDor/src", "Template.vb", "customer", "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" AutoEventWireup=""false"" CodeFile=""CustomerView.aspx.vb"" Inherits=""Orders.Web.CustomerView""%>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" CssClass=""LabelStyle"">customer_id:</asp:Label>")>
+    <InlineData("026_PridaDor/src", "Template.vb", Nothing, "<%@ Control Language=""VB"" AutoEventWireup=""false"" CodeFile=""RolesEdit.ascx.vb"" Inherits=""Orders.Web.RolesEdit"" TargetSchema=""http://schemas.microsoft.com/intellisense/ie5"" %>")>
+    <InlineData("027_PridaDor/src", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
+    <InlineData("028_PridaDor/src", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
+    <InlineData("030_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
+    <InlineData("031_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerWebService.cs", "return CustomerBusiness.Load(""OrdersConnectionConnectionString"", CustomerId, withChildren);")>
     Public Sub TemplateGeneratesItsFile(part As String, templateFile As String, table As String, ParamArray expectedLines As String())
         Dim lines As String() = fixture.Generate(part, templateFile, table)
 
@@ -65,8 +65,8 @@ Public Class TemplateTests
     End Sub
 
     <Theory>
-    <InlineData("003_PridaDor", "CatUserData.vb", Nothing)>
-    <InlineData("031_PridaDor", "Template.vb", "customer")>
+    <InlineData("003_PridaDor/src", "CatUserData.vb", Nothing)>
+    <InlineData("031_PridaDor/src", "Template.vb", "customer")>
     Public Sub CatchBlocksCompileAndLeaveTheMethod(part As String, templateFile As String, table As String)
         Dim sqlCe As String() = Array.ConvertAll(fixture.Generate(part, templateFile, table, {New String() {"ADONETDatabaseClient", "SqlServerCe"}}), Function(line) line.Trim())
         Assert.Contains("catch (System.Data.SqlServerCe.SqlCeException ex)", sqlCe)
@@ -83,7 +83,7 @@ Public Class TemplateTests
         Dim view As ADOTable = fixture.Schema.Tables.Find(Function(table) table.TableName = "active_customer")
         view.IsExcluded = True
         Try
-            Dim lines As String() = Array.ConvertAll(fixture.Generate("007_PridaDor", "frmMain.vb"), Function(line) line.Trim())
+            Dim lines As String() = Array.ConvertAll(fixture.Generate("007_PridaDor/src", "frmMain.vb"), Function(line) line.Trim())
             Assert.DoesNotContain(lines, Function(line) line.Contains("menuActiveCustomer"))
             Assert.Contains("this.menuViews.Enabled = false;", lines)
         Finally
@@ -93,14 +93,14 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub ResourceEditPageRecordsItsReturnTargetOnTheFirstLoadOnly()
-        Dim lines As String() = Array.ConvertAll(fixture.Generate("010_PridaDor", "CatResourceRelatedResourceEdit.aspx.vb"), Function(line) line.Trim())
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("010_PridaDor/src", "CatResourceRelatedResourceEdit.aspx.vb"), Function(line) line.Trim())
         Dim record As Integer = Array.IndexOf(lines, "// Record the refering page so we can return there after the update is processed:")
         Assert.Equal({"if (!Page.IsPostBack)", "{"}, lines.Skip(record - 2).Take(2))
     End Sub
 
     <Fact>
     Public Sub FlatMenuShowsAnItemOnlyWhenEveryRequiredFieldIsPresent()
-        Dim lines As String() = Array.ConvertAll(fixture.Generate("018_PridaDor", "FlatMenu.vb"), Function(line) line.Trim())
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("018_PridaDor/src", "FlatMenu.vb"), Function(line) line.Trim())
 
         Assert.Equal(2, Array.FindAll(lines, Function(line) line = "RequiredFieldsPresent = True").Length)
         Assert.Equal(2, Array.FindAll(lines, Function(line) line = "RequiredFieldsPresent = RequiredFieldsPresent AndAlso (Not (objStateEngine(dr(""ConnectionName"").ToString + ""."" + RequiredField).ToString = """"))").Length)
@@ -108,7 +108,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub SettingsPageKeepsEachAreasStoredStyleAndTheTabFontColour()
-        Dim lines As String() = Array.ConvertAll(fixture.Generate("027_PridaDor", "Template.vb"), Function(line) line.Trim())
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("027_PridaDor/src", "Template.vb"), Function(line) line.Trim())
 
         For Each area As String In New String() {"NavBar", "Tab", "Footer"}
             Assert.Contains(lines, Function(line) line.StartsWith("UISupport.PopulateComboBox(cbo" & area & "Style, ") AndAlso line.EndsWith(", obj." & area & "Style.ToString)"))
@@ -119,12 +119,12 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub PerTableTemplateWritesNoFileForATableWithoutPrimaryKey()
-        Assert.Null(fixture.Generate("030_PridaDor", "Template.vb", "note"))
+        Assert.Null(fixture.Generate("030_PridaDor/src", "Template.vb", "note"))
     End Sub
 
     <Fact>
     Public Sub MenuRecordGoesUnderItsMenuEntity()
-        fixture.Generate("027_PridaDor", "Template.vb")
+        fixture.Generate("027_PridaDor/src", "Template.vb")
         fixture.LastGenerator.SerializeParametersSQL()
 
         Using connection As New NpgsqlConnection(fixture.ConnectionString)
