@@ -22,7 +22,7 @@ Public Class TemplateTests
     End Sub
 
     <Theory>
-    <InlineData("003_PridaDor/src", "CatUserData.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web.Data")>
+    <InlineData("PridaDor/CatUserData.cs", "CatUserData.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web.Data")>
     <InlineData("004_PridaDor/src", "AddDialog.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""AddDialog.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.AddDialog"" %>")>
     <InlineData("005_PridaDor/src", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
     <InlineData("006_PridaDor/src", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
@@ -65,7 +65,7 @@ Public Class TemplateTests
     End Sub
 
     <Theory>
-    <InlineData("003_PridaDor/src", "CatUserData.vb", Nothing)>
+    <InlineData("PridaDor/CatUserData.cs", "CatUserData.vb", Nothing)>
     <InlineData("031_PridaDor/src", "Template.vb", "customer")>
     Public Sub CatchBlocksCompileAndLeaveTheMethod(part As String, templateFile As String, table As String)
         Dim sqlCe As String() = Array.ConvertAll(fixture.Generate(part, templateFile, table, {New String() {"ADONETDatabaseClient", "SqlServerCe"}}), Function(line) line.Trim())
