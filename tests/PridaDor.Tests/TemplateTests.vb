@@ -23,7 +23,7 @@ Public Class TemplateTests
 
     <Theory>
     <InlineData("PridaDor/CatUserData.cs", "CatUserData.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web.Data")>
-    <InlineData("004_PridaDor/src", "AddDialog.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""AddDialog.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.AddDialog"" %>")>
+    <InlineData("PridaDor/AddDialog.aspx", "AddDialog.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""AddDialog.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.AddDialog"" %>")>
     <InlineData("005_PridaDor/src", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
     <InlineData("006_PridaDor/src", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
     <InlineData("007_PridaDor/src", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
