@@ -25,7 +25,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/CatUserData.cs", "CatUserData.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web.Data")>
     <InlineData("PridaDor/AddDialog.aspx", "AddDialog.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""AddDialog.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.AddDialog"" %>")>
     <InlineData("PridaDor/CatMetaDataEdit.aspx.vb", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
-    <InlineData("006_PridaDor/src", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
+    <InlineData("PridaDor/CatResourceAdmin.aspx.cs", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
     <InlineData("007_PridaDor/src", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
     <InlineData("008_PridaDor/src", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog", "Public IframeHTML As String", "Public Property DialogTitle() As String", "If Not (Request(""ScreenName"") Is Nothing) AndAlso Not (Request(""ScreenName"").Length = 0) Then")>
     <InlineData("009_PridaDor/src", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
