@@ -26,7 +26,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/AddDialog.aspx", "AddDialog.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""AddDialog.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.AddDialog"" %>")>
     <InlineData("PridaDor/CatMetaDataEdit.aspx.vb", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
     <InlineData("PridaDor/CatResourceAdmin.aspx.cs", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
-    <InlineData("007_PridaDor/src", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
+    <InlineData("PridaDor/frmMain.cs", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
     <InlineData("008_PridaDor/src", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog", "Public IframeHTML As String", "Public Property DialogTitle() As String", "If Not (Request(""ScreenName"") Is Nothing) AndAlso Not (Request(""ScreenName"").Length = 0) Then")>
     <InlineData("009_PridaDor/src", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
     <InlineData("010_PridaDor/src", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;", "ViewScript += ""ShowResourceViewPopup('View Resource','ResourceID','"" + HttpUtility.JavaScriptStringEncode(txtOriginalValueResourceId.Text) + ""');"";")>
@@ -83,7 +83,7 @@ Public Class TemplateTests
         Dim view As ADOTable = fixture.Schema.Tables.Find(Function(table) table.TableName = "active_customer")
         view.IsExcluded = True
         Try
-            Dim lines As String() = Array.ConvertAll(fixture.Generate("007_PridaDor/src", "frmMain.vb"), Function(line) line.Trim())
+            Dim lines As String() = Array.ConvertAll(fixture.Generate("PridaDor/frmMain.cs", "frmMain.vb"), Function(line) line.Trim())
             Assert.DoesNotContain(lines, Function(line) line.Contains("menuActiveCustomer"))
             Assert.Contains("this.menuViews.Enabled = false;", lines)
         Finally
