@@ -28,7 +28,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/CatResourceAdmin.aspx.cs", "Template.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web")>
     <InlineData("PridaDor/frmMain.cs", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
     <InlineData("PridaDor/AddDialog.aspx.vb", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog", "Public IframeHTML As String", "Public Property DialogTitle() As String", "If Not (Request(""ScreenName"") Is Nothing) AndAlso Not (Request(""ScreenName"").Length = 0) Then")>
-    <InlineData("009_PridaDor/src", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
+    <InlineData("PridaDor/Settings.cs", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
     <InlineData("010_PridaDor/src", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;", "ViewScript += ""ShowResourceViewPopup('View Resource','ResourceID','"" + HttpUtility.JavaScriptStringEncode(txtOriginalValueResourceId.Text) + ""');"";")>
     <InlineData("011_PridaDor/src", "CatResourceTypeBrowse.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web", "imgTypeImageSQL += "" WHERE [ResourceTypeId] = "" + int.Parse(strResourceTypeID);")>
     <InlineData("012_PridaDor/src", "V8.0_Standard_VB_ItemTemplates_Web_WebServiceFrame.vb", "customer", "'*  Class:      CustomerWebServiceFrame.aspx.cs", "Imports Orders.Web.Business")>
