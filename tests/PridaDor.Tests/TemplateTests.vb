@@ -29,7 +29,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/frmMain.cs", "frmMain.vb", Nothing, "private System.Windows.Forms.MenuItem menuCustomer;", "private System.Windows.Forms.MenuItem menuOrderLine;", "private System.Windows.Forms.MenuItem menuActiveCustomer;")>
     <InlineData("PridaDor/AddDialog.aspx.vb", "Template.vb", Nothing, "Namespace Orders.Web", "Public Class AddDialog", "Public IframeHTML As String", "Public Property DialogTitle() As String", "If Not (Request(""ScreenName"") Is Nothing) AndAlso Not (Request(""ScreenName"").Length = 0) Then")>
     <InlineData("PridaDor/Settings.cs", "Settings.vb", Nothing, "namespace Orders.Web.NUnit", "public static string OrdersConnectionConnectionString")>
-    <InlineData("010_PridaDor/src", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;", "ViewScript += ""ShowResourceViewPopup('View Resource','ResourceID','"" + HttpUtility.JavaScriptStringEncode(txtOriginalValueResourceId.Text) + ""');"";")>
+    <InlineData("PridaDor/CatResourceRelatedResourceEdit.aspx.cs", "CatResourceRelatedResourceEdit.aspx.vb", Nothing, "using Orders.Web.Business;", "using Orders.Web.Data;", "ViewScript += ""ShowResourceViewPopup('View Resource','ResourceID','"" + HttpUtility.JavaScriptStringEncode(txtOriginalValueResourceId.Text) + ""');"";")>
     <InlineData("011_PridaDor/src", "CatResourceTypeBrowse.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web", "imgTypeImageSQL += "" WHERE [ResourceTypeId] = "" + int.Parse(strResourceTypeID);")>
     <InlineData("012_PridaDor/src", "V8.0_Standard_VB_ItemTemplates_Web_WebServiceFrame.vb", "customer", "'*  Class:      CustomerWebServiceFrame.aspx.cs", "Imports Orders.Web.Business")>
     <InlineData("013_PridaDor/src", "Template.vb", "customer", "<title>Help for Our customers edit screen</title>", "customer_id:", "OrderLine grid:")>
@@ -93,7 +93,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub ResourceEditPageRecordsItsReturnTargetOnTheFirstLoadOnly()
-        Dim lines As String() = Array.ConvertAll(fixture.Generate("010_PridaDor/src", "CatResourceRelatedResourceEdit.aspx.vb"), Function(line) line.Trim())
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("PridaDor/CatResourceRelatedResourceEdit.aspx.cs", "CatResourceRelatedResourceEdit.aspx.vb"), Function(line) line.Trim())
         Dim record As Integer = Array.IndexOf(lines, "// Record the refering page so we can return there after the update is processed:")
         Assert.Equal({"if (!Page.IsPostBack)", "{"}, lines.Skip(record - 2).Take(2))
     End Sub
