@@ -34,7 +34,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/TableWebServiceFrame.aspx.vb", "V8.0_Standard_VB_ItemTemplates_Web_WebServiceFrame.vb", "customer", "'*  Class:      CustomerWebServiceFrame.aspx.cs", "Imports Orders.Web.Business")>
     <InlineData("PridaDor/TableEditHelp", "Template.vb", "customer", "<title>Help for Our customers edit screen</title>", "customer_id:", "OrderLine grid:")>
     <InlineData("PridaDor/TableViewHelp", "Template.vb", "customer", "<title>Help for Our customers view screen</title>", "customer_id:", "OrderLine grid:")>
-    <InlineData("015_PridaDor/src", "Template.cs", Nothing, "<%@ Page language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""ResetPassword.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ResetPassword"" %>")>
+    <InlineData("PridaDor/ResetPassword.aspx", "Template.cs", Nothing, "<%@ Page language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""ResetPassword.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ResetPassword"" %>")>
     <InlineData("016_PridaDor/src", "template.vb", Nothing, "<%@ Control CodeFile=""TreePopup.ascx.vb"" Language=""VB"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopup"" %>")>
     <InlineData("017_PridaDor/src", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web",
         "private Boolean NoUserError { get { return Convert.ToBoolean(ViewState[""NoUserError""]); } set { ViewState[""NoUserError""] = value; } }",
