@@ -35,7 +35,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/TableEditHelp", "Template.vb", "customer", "<title>Help for Our customers edit screen</title>", "customer_id:", "OrderLine grid:")>
     <InlineData("PridaDor/TableViewHelp", "Template.vb", "customer", "<title>Help for Our customers view screen</title>", "customer_id:", "OrderLine grid:")>
     <InlineData("PridaDor/ResetPassword.aspx", "Template.cs", Nothing, "<%@ Page language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""ResetPassword.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ResetPassword"" %>")>
-    <InlineData("016_PridaDor/src", "template.vb", Nothing, "<%@ Control CodeFile=""TreePopup.ascx.vb"" Language=""VB"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopup"" %>")>
+    <InlineData("PridaDor/TreePopup.ascx", "template.vb", Nothing, "<%@ Control CodeFile=""TreePopup.ascx.vb"" Language=""VB"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopup"" %>")>
     <InlineData("017_PridaDor/src", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web",
         "private Boolean NoUserError { get { return Convert.ToBoolean(ViewState[""NoUserError""]); } set { ViewState[""NoUserError""] = value; } }",
         "lblMessage.Text =  ""Password for '"" + HttpUtility.HtmlEncode(UserName) + ""' has been reset to: "" + NewPassword + ""<br>Click 'OK' to return to User edit screen"";")>
