@@ -36,7 +36,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/TableViewHelp", "Template.vb", "customer", "<title>Help for Our customers view screen</title>", "customer_id:", "OrderLine grid:")>
     <InlineData("PridaDor/ResetPassword.aspx", "Template.cs", Nothing, "<%@ Page language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""ResetPassword.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ResetPassword"" %>")>
     <InlineData("PridaDor/TreePopup.ascx", "template.vb", Nothing, "<%@ Control CodeFile=""TreePopup.ascx.vb"" Language=""VB"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopup"" %>")>
-    <InlineData("017_PridaDor/src", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web",
+    <InlineData("PridaDor/ResetPassword.aspx.cs", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web",
         "private Boolean NoUserError { get { return Convert.ToBoolean(ViewState[""NoUserError""]); } set { ViewState[""NoUserError""] = value; } }",
         "lblMessage.Text =  ""Password for '"" + HttpUtility.HtmlEncode(UserName) + ""' has been reset to: "" + NewPassword + ""<br>Click 'OK' to return to User edit screen"";")>
     <InlineData("018_PridaDor/src", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web", "If Not (dsMenu Is Nothing) AndAlso Not (dsMenu.Tables.Count = 0) Then")>
