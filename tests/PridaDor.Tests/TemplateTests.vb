@@ -39,7 +39,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/ResetPassword.aspx.cs", "Template.vb", Nothing, "using Orders.Web.Business;", "namespace Orders.Web",
         "private Boolean NoUserError { get { return Convert.ToBoolean(ViewState[""NoUserError""]); } set { ViewState[""NoUserError""] = value; } }",
         "lblMessage.Text =  ""Password for '"" + HttpUtility.HtmlEncode(UserName) + ""' has been reset to: "" + NewPassword + ""<br>Click 'OK' to return to User edit screen"";")>
-    <InlineData("018_PridaDor/src", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web", "If Not (dsMenu Is Nothing) AndAlso Not (dsMenu.Tables.Count = 0) Then")>
+    <InlineData("PridaDor/FlatMenu.ascx.vb", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web", "If Not (dsMenu Is Nothing) AndAlso Not (dsMenu.Tables.Count = 0) Then")>
     <InlineData("019_PridaDor/src", "ImageUpload.aspx.generator.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""ImageUpload.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ImageUpload"" %>")>
     <InlineData("020_PridaDor/src", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web",
         "public string strIframeHTML;", "if (!string.IsNullOrEmpty(Title))",
@@ -100,7 +100,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub FlatMenuShowsAnItemOnlyWhenEveryRequiredFieldIsPresent()
-        Dim lines As String() = Array.ConvertAll(fixture.Generate("018_PridaDor/src", "FlatMenu.vb"), Function(line) line.Trim())
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("PridaDor/FlatMenu.ascx.vb", "FlatMenu.vb"), Function(line) line.Trim())
 
         Assert.Equal(2, Array.FindAll(lines, Function(line) line = "RequiredFieldsPresent = True").Length)
         Assert.Equal(2, Array.FindAll(lines, Function(line) line = "RequiredFieldsPresent = RequiredFieldsPresent AndAlso (Not (objStateEngine(dr(""ConnectionName"").ToString + ""."" + RequiredField).ToString = """"))").Length)
