@@ -41,7 +41,7 @@ Public Class TemplateTests
         "lblMessage.Text =  ""Password for '"" + HttpUtility.HtmlEncode(UserName) + ""' has been reset to: "" + NewPassword + ""<br>Click 'OK' to return to User edit screen"";")>
     <InlineData("PridaDor/FlatMenu.ascx.vb", "FlatMenu.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web", "If Not (dsMenu Is Nothing) AndAlso Not (dsMenu.Tables.Count = 0) Then")>
     <InlineData("PridaDor/ImageUpload.aspx", "ImageUpload.aspx.generator.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""ImageUpload.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.ImageUpload"" %>")>
-    <InlineData("020_PridaDor/src", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web",
+    <InlineData("PridaDor/CatResourceViewContainer.aspx.cs", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web",
         "public string strIframeHTML;", "if (!string.IsNullOrEmpty(Title))",
         "if (!string.IsNullOrEmpty(PageURL) && Uri.TryCreate(PageURL, UriKind.RelativeOrAbsolute, out PageUri) && (!PageUri.IsAbsoluteUri || PageUri.Scheme == Uri.UriSchemeHttp || PageUri.Scheme == Uri.UriSchemeHttps))")>
     <InlineData("021_PridaDor/src", "HelpInfo.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""HelpInfo.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.HelpInfo"" %>")>
