@@ -44,7 +44,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/CatResourceViewContainer.aspx.cs", "CS_GlobalTemplates_Web_CatResourceViewContainer.aspx.vb", Nothing, "// Project Name: Order desk", "namespace Orders.Web",
         "public string strIframeHTML;", "if (!string.IsNullOrEmpty(Title))",
         "if (!string.IsNullOrEmpty(PageURL) && Uri.TryCreate(PageURL, UriKind.RelativeOrAbsolute, out PageUri) && (!PageUri.IsAbsoluteUri || PageUri.Scheme == Uri.UriSchemeHttp || PageUri.Scheme == Uri.UriSchemeHttps))")>
-    <InlineData("021_PridaDor/src", "HelpInfo.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""HelpInfo.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.HelpInfo"" %>")>
+    <InlineData("PridaDor/HelpInfo.aspx", "HelpInfo.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""HelpInfo.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.HelpInfo"" %>")>
     <InlineData("022_PridaDor/src", "Template.vb", "customer", "<%@ MasterType TypeName=""Orders.Web.CATBaseMaster"" %>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" cssclass=""LabelStyle"">customer_id:</asp:Label>",
         "<asp:Label id=""lblLabelName"" runat=""server"" cssclass=""LabelStyle"">Name &amp; &quot;nick&quot;:</asp:Label>")>
     <InlineData("023_PridaDor/src", "Template.vb", Nothing, "' Project Name: Order desk", "Namespace Orders.Web")>
