@@ -45,7 +45,7 @@ Public Class TemplateTests
         "public string strIframeHTML;", "if (!string.IsNullOrEmpty(Title))",
         "if (!string.IsNullOrEmpty(PageURL) && Uri.TryCreate(PageURL, UriKind.RelativeOrAbsolute, out PageUri) && (!PageUri.IsAbsoluteUri || PageUri.Scheme == Uri.UriSchemeHttp || PageUri.Scheme == Uri.UriSchemeHttps))")>
     <InlineData("PridaDor/HelpInfo.aspx", "HelpInfo.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""HelpInfo.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.HelpInfo"" %>")>
-    <InlineData("022_PridaDor/src", "Template.vb", "customer", "<%@ MasterType TypeName=""Orders.Web.CATBaseMaster"" %>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" cssclass=""LabelStyle"">customer_id:</asp:Label>",
+    <InlineData("PridaDor/TableList.aspx", "Template.vb", "customer", "<%@ MasterType TypeName=""Orders.Web.CATBaseMaster"" %>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" cssclass=""LabelStyle"">customer_id:</asp:Label>",
         "<asp:Label id=""lblLabelName"" runat=""server"" cssclass=""LabelStyle"">Name &amp; &quot;nick&quot;:</asp:Label>")>
     <InlineData("023_PridaDor/src", "Template.vb", Nothing, "' Project Name: Order desk", "Namespace Orders.Web")>
     <InlineData("024_PridaDor/src", "Template.cs", Nothing, "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""Login.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.Login"" %>")>
