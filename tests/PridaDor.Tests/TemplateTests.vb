@@ -50,7 +50,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/MenuTab.ascx.vb", "Template.vb", Nothing, "' Project Name: Order desk", "Namespace Orders.Web")>
     <InlineData("PridaDor/Login.aspx", "Template.cs", Nothing, "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""Login.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.Login"" %>")>
     <InlineData("PridaDor/TableView.aspx", "Template.vb", "customer", "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" AutoEventWireup=""false"" CodeFile=""CustomerView.aspx.vb"" Inherits=""Orders.Web.CustomerView""%>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" CssClass=""LabelStyle"">customer_id:</asp:Label>")>
-    <InlineData("026_PridaDor/src", "Template.vb", Nothing, "<%@ Control Language=""VB"" AutoEventWireup=""false"" CodeFile=""RolesEdit.ascx.vb"" Inherits=""Orders.Web.RolesEdit"" TargetSchema=""http://schemas.microsoft.com/intellisense/ie5"" %>")>
+    <InlineData("PridaDor/RolesEdit.ascx", "Template.vb", Nothing, "<%@ Control Language=""VB"" AutoEventWireup=""false"" CodeFile=""RolesEdit.ascx.vb"" Inherits=""Orders.Web.RolesEdit"" TargetSchema=""http://schemas.microsoft.com/intellisense/ie5"" %>")>
     <InlineData("027_PridaDor/src", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
     <InlineData("028_PridaDor/src", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
     <InlineData("030_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
