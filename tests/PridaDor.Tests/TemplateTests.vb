@@ -51,7 +51,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/Login.aspx", "Template.cs", Nothing, "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" CodeFile=""Login.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.Login"" %>")>
     <InlineData("PridaDor/TableView.aspx", "Template.vb", "customer", "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" AutoEventWireup=""false"" CodeFile=""CustomerView.aspx.vb"" Inherits=""Orders.Web.CustomerView""%>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" CssClass=""LabelStyle"">customer_id:</asp:Label>")>
     <InlineData("PridaDor/RolesEdit.ascx", "Template.vb", Nothing, "<%@ Control Language=""VB"" AutoEventWireup=""false"" CodeFile=""RolesEdit.ascx.vb"" Inherits=""Orders.Web.RolesEdit"" TargetSchema=""http://schemas.microsoft.com/intellisense/ie5"" %>")>
-    <InlineData("027_PridaDor/src", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
+    <InlineData("PridaDor/CatSettingsEdit.aspx.vb", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
     <InlineData("028_PridaDor/src", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
     <InlineData("030_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
     <InlineData("031_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerWebService.cs", "return CustomerBusiness.Load(""OrdersConnectionConnectionString"", CustomerId, withChildren);")>
@@ -108,7 +108,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub SettingsPageKeepsEachAreasStoredStyleAndTheTabFontColour()
-        Dim lines As String() = Array.ConvertAll(fixture.Generate("027_PridaDor/src", "Template.vb"), Function(line) line.Trim())
+        Dim lines As String() = Array.ConvertAll(fixture.Generate("PridaDor/CatSettingsEdit.aspx.vb", "Template.vb"), Function(line) line.Trim())
 
         For Each area As String In New String() {"NavBar", "Tab", "Footer"}
             Assert.Contains(lines, Function(line) line.StartsWith("UISupport.PopulateComboBox(cbo" & area & "Style, ") AndAlso line.EndsWith(", obj." & area & "Style.ToString)"))
@@ -124,7 +124,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub MenuRecordGoesUnderItsMenuEntity()
-        fixture.Generate("027_PridaDor/src", "Template.vb")
+        fixture.Generate("PridaDor/CatSettingsEdit.aspx.vb", "Template.vb")
         fixture.LastGenerator.SerializeParametersSQL()
 
         Using connection As New NpgsqlConnection(fixture.ConnectionString)
