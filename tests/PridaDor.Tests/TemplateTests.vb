@@ -52,7 +52,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/TableView.aspx", "Template.vb", "customer", "<%@ Page Language=""VB"" MasterPageFile=""~/MasterPage.master"" AutoEventWireup=""false"" CodeFile=""CustomerView.aspx.vb"" Inherits=""Orders.Web.CustomerView""%>", "<asp:Label id=""lblLabelCustomerId"" runat=""server"" CssClass=""LabelStyle"">customer_id:</asp:Label>")>
     <InlineData("PridaDor/RolesEdit.ascx", "Template.vb", Nothing, "<%@ Control Language=""VB"" AutoEventWireup=""false"" CodeFile=""RolesEdit.ascx.vb"" Inherits=""Orders.Web.RolesEdit"" TargetSchema=""http://schemas.microsoft.com/intellisense/ie5"" %>")>
     <InlineData("PridaDor/CatSettingsEdit.aspx.vb", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
-    <InlineData("028_PridaDor/src", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
+    <InlineData("PridaDor/TreePopupPage.aspx", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
     <InlineData("030_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
     <InlineData("031_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerWebService.cs", "return CustomerBusiness.Load(""OrdersConnectionConnectionString"", CustomerId, withChildren);")>
     Public Sub TemplateGeneratesItsFile(part As String, templateFile As String, table As String, ParamArray expectedLines As String())
