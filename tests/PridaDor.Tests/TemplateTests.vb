@@ -53,7 +53,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/RolesEdit.ascx", "Template.vb", Nothing, "<%@ Control Language=""VB"" AutoEventWireup=""false"" CodeFile=""RolesEdit.ascx.vb"" Inherits=""Orders.Web.RolesEdit"" TargetSchema=""http://schemas.microsoft.com/intellisense/ie5"" %>")>
     <InlineData("PridaDor/CatSettingsEdit.aspx.vb", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
     <InlineData("PridaDor/TreePopupPage.aspx", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
-    <InlineData("030_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
+    <InlineData("PridaDor/TableNUnit.cs", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
     <InlineData("031_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerWebService.cs", "return CustomerBusiness.Load(""OrdersConnectionConnectionString"", CustomerId, withChildren);")>
     Public Sub TemplateGeneratesItsFile(part As String, templateFile As String, table As String, ParamArray expectedLines As String())
         Dim lines As String() = fixture.Generate(part, templateFile, table)
@@ -119,7 +119,7 @@ Public Class TemplateTests
 
     <Fact>
     Public Sub PerTableTemplateWritesNoFileForATableWithoutPrimaryKey()
-        Assert.Null(fixture.Generate("030_PridaDor/src", "Template.vb", "note"))
+        Assert.Null(fixture.Generate("PridaDor/TableNUnit.cs", "Template.vb", "note"))
     End Sub
 
     <Fact>
