@@ -54,7 +54,7 @@ Public Class TemplateTests
     <InlineData("PridaDor/CatSettingsEdit.aspx.vb", "Template.vb", Nothing, "Imports Orders.Web.Business", "Namespace Orders.Web")>
     <InlineData("PridaDor/TreePopupPage.aspx", "TreePopupPage.aspx.vb", Nothing, "<%@ Page language=""VB"" CodeFile=""TreePopupPage.aspx.vb"" AutoEventWireup=""false"" Inherits=""Orders.Web.TreePopupPage"" %>")>
     <InlineData("PridaDor/TableNUnit.cs", "Template.vb", "customer", "// Class Name:   CustomerNUnit", "namespace Orders.Web.NUnit")>
-    <InlineData("031_PridaDor/src", "Template.vb", "customer", "// Class Name:   CustomerWebService.cs", "return CustomerBusiness.Load(""OrdersConnectionConnectionString"", CustomerId, withChildren);")>
+    <InlineData("PridaDor/TableWebService.cs", "Template.vb", "customer", "// Class Name:   CustomerWebService.cs", "return CustomerBusiness.Load(""OrdersConnectionConnectionString"", CustomerId, withChildren);")>
     Public Sub TemplateGeneratesItsFile(part As String, templateFile As String, table As String, ParamArray expectedLines As String())
         Dim lines As String() = fixture.Generate(part, templateFile, table)
 
@@ -66,7 +66,7 @@ Public Class TemplateTests
 
     <Theory>
     <InlineData("PridaDor/CatUserData.cs", "CatUserData.vb", Nothing)>
-    <InlineData("031_PridaDor/src", "Template.vb", "customer")>
+    <InlineData("PridaDor/TableWebService.cs", "Template.vb", "customer")>
     Public Sub CatchBlocksCompileAndLeaveTheMethod(part As String, templateFile As String, table As String)
         Dim sqlCe As String() = Array.ConvertAll(fixture.Generate(part, templateFile, table, {New String() {"ADONETDatabaseClient", "SqlServerCe"}}), Function(line) line.Trim())
         Assert.Contains("catch (System.Data.SqlServerCe.SqlCeException ex)", sqlCe)
